@@ -1,0 +1,93 @@
+Public Class turnInHomework
+    Dim task_ID As String
+    Dim student_ID As String
+
+    Private Sub turnInHomework_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        Label1.Text = "把作业记录提交到网站的步骤：" & vbCr & vbCr & _
+        "1.在下方窗口登陆到晨星学习网站，所在班级----作业----提交作业记录" & vbCr & _
+        "2.点击查看作业任务按钮。" & vbCr & _
+        "3.点击交作业1按钮。" & vbCr & _
+        "4.点击交作业2按钮。" & vbCr & _
+        "5.操作成功后退出。" & vbCr & vbCr & _
+        "如果显示的作业描述不符合你想做的作业，返回网页后选择正确的作业，再重复第2、3步。"
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        readHtmlTagValue()
+    End Sub
+
+    Private Sub readHtmlTagValue()
+        Dim file_name As String = ""
+        Dim fileDoc As HtmlDocument = WebBrowser1.Document
+        ' Values are read only when the page has a non-empty task_ID field. Otherwise the earlier
+        ' values stay and no message appears.
+        If (fileDoc IsNot Nothing) AndAlso (fileDoc.All("task_ID") IsNot Nothing) AndAlso Not String.IsNullOrEmpty(fileDoc.All("task_ID").GetAttribute("value")) Then
+            Me.task_ID = fileDoc.All("task_ID").GetAttribute("value")
+            Me.student_ID = fileDoc.All("student_ID").GetAttribute("value")
+            file_name = fileDoc.All("file_name").GetAttribute("value")
+            MsgBox("你将要提交的作业任务编号是：" & vbCr & _
+                Me.task_ID & vbCr & vbCr & _
+                "你将要提交的作业任务描述如下：" & vbCr & _
+                file_name & vbCr & vbCr & _
+                "点击确定后按交作业1按钮" & vbCr, MsgBoxStyle.OkOnly, "查看作业任务")
+        End If
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Dim task_ID, file_name, StudentsWordCount, days_limit, class_ID, AttendClassCount, Homeworkscores, label13Value, order As String
+
+        Dim p_1 As String = "p_1="
+        Dim p_2 As String = "p_2="
+        Dim p_3 As String = "p_3="
+        Dim p_4 As String = "p_4="
+        Dim p_5 As String = "p_5="
+        Dim p_6 As String = "p_6="
+        Dim p_7 As String = "p_7="
+        Dim p_8 As String = "p_8="
+        Dim p_9 As String = "p_9="
+        Dim join As String
+        Dim postData As String
+        Dim type As Object
+        Dim length As Object
+
+        ' This is the value kept by the last successful task read. If the task was never read, it
+        ' is Nothing and p_1 goes out empty.
+        task_ID = Me.task_ID
+        file_name = Form1.filename
+        StudentsWordCount = Form1.Label2.Text
+        days_limit = Form1.Label3.Text
+        class_ID = Form1.Label4.Text
+        AttendClassCount = Form1.Label11.Text
+        Homeworkscores = Form1.Label12.Text
+        label13Value = Form1.Label13.Text
+        order = Dialog2.order
+
+        join = "&"
+        ' Values are joined in order as they stand, e.g. "p_1=12&p_2=...&p_9=3".
+        postData = p_1 & task_ID & join & _
+                    p_2 & file_name & join & _
+                    p_3 & StudentsWordCount & join & _
+                    p_4 & days_limit & join & _
+                    p_5 & class_ID & join & _
+                    p_6 & AttendClassCount & join & _
+                    p_7 & Homeworkscores & join & _
+                    p_8 & label13Value & join & _
+                    p_9 & order
+
+        type = "Content-Type: application/x-www-form-urlencoded" & Chr(10) & Chr(13)
+        length = System.Text.Encoding.ASCII.GetBytes(postData)
+        ' Passing post data makes the browser send a POST instead of a GET. The result page
+        ' replaces the current page in the same browser, so the login session from the first step
+        ' is kept.
+        WebBrowser1.Navigate("http://localhost/Bob/taskOfTheClassDetial.php", Nothing, length, type)
+    End Sub
+
+    ''' <summary>
+    ''' End stops the whole application at once, not just this form.
+    ''' </summary>
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        End
+    End Sub
+
+End Class
