@@ -7,6 +7,13 @@ Partial Public Class Form1_mci1
     Inherits System.Windows.Forms.Form
 
     Dim srtArray() As Form_mci2.wordAndTime
+    Dim srtArray2() As Form_mci2.wordAndTime
+    Dim srtFilename As String
+    Dim srt2Filename As String
+    Dim lrcFilename As String
+    Dim anum As Integer
+    Dim randomIndex As Integer
+    Dim thenum As New Random
     Dim okla As Boolean
     Dim originalFile As String
     Dim doc As XmlDocument
