@@ -651,15 +651,15 @@ Public Class Form1
             Case "seen.txt"
                 MsgBox("启明宝贝自动为您删除此文件中已经记住的单词")
                 ' known.txt is looked up in the folder of the seen.txt file.
-                Call slimAFile(presentFile, presentFile.Substring(0, presentFile.LastIndexOf("\")) & "\known.txt")
+                Call slimAFile(presentFile, presentFile.Substring(0, presentFile.LastIndexOf(IO.Path.DirectorySeparatorChar)) & "\known.txt")
             Case "sten.txt"
             Case "oken.txt"
             Case "nown.txt"
             Case "pelt.txt"
             Case Else
                 ' Makes the relative paths "myfiles\known.txt" and "temp.txt" resolve in the word
-                ' list's folder. The path must contain a backslash.
-                Directory.SetCurrentDirectory(presentFile.Substring(0, presentFile.LastIndexOf("\")))
+                ' list's folder. The path must contain a directory separator.
+                Directory.SetCurrentDirectory(presentFile.Substring(0, presentFile.LastIndexOf(IO.Path.DirectorySeparatorChar)))
 
                 response = MsgBox("是否删除此词库中已经记住的单词?", 4, "删除已学单词")
 
@@ -700,7 +700,7 @@ Public Class Form1
                     Case "nown.txt"
                     Case "pelt.txt"
                     Case Else
-                        Directory.SetCurrentDirectory(presentFile.Substring(0, presentFile.LastIndexOf("\")))
+                        Directory.SetCurrentDirectory(presentFile.Substring(0, presentFile.LastIndexOf(IO.Path.DirectorySeparatorChar)))
                         response = MsgBox("是否删除此词库中已经会拼的单词?", 4, "删除会拼单词")
                         If response = MsgBoxResult.Yes Then
                             slimAFile(presentFile, "myfiles\spelt.txt")
@@ -781,13 +781,13 @@ Public Class Form1
         Select Case tempLetters   '用于判断删除还是不删除
             Case "seen.txt"
                 MsgBox("启明宝贝自动为您删除此文件中已经记住的单词")
-                slimAFile(presentFile, presentFile.Substring(0, presentFile.LastIndexOf("\")) & "\known.txt")
+                slimAFile(presentFile, presentFile.Substring(0, presentFile.LastIndexOf(IO.Path.DirectorySeparatorChar)) & "\known.txt")
             Case "sten.txt"
             Case "oken.txt"
             Case "nown.txt"
             Case "pelt.txt"
             Case Else
-                Directory.SetCurrentDirectory(presentFile.Substring(0, presentFile.LastIndexOf("\")))
+                Directory.SetCurrentDirectory(presentFile.Substring(0, presentFile.LastIndexOf(IO.Path.DirectorySeparatorChar)))
 
                 response = MsgBox("是否删除此词库中已经记住的单词?", 4, "删除已学单词")
 
@@ -867,7 +867,7 @@ Public Class Form1
             Case "nown.txt"
             Case "pelt.txt"
             Case Else
-                Directory.SetCurrentDirectory(presentFile.Substring(0, presentFile.LastIndexOf("\")))
+                Directory.SetCurrentDirectory(presentFile.Substring(0, presentFile.LastIndexOf(IO.Path.DirectorySeparatorChar)))
 
                 response = MsgBox("是否删除此词库中已经会拼的单词?", 4, "删除会拼单词")
 

@@ -30,11 +30,11 @@ Partial Public Class Form1_mci1
         Dim leftFile As String
         Dim dictionaryFile As String
         dictionaryFile = Application.StartupPath & "\dictionary.txt"
-        ' Both output names add a prefix after the last backslash, so they land beside the word
+        ' Both output names add a prefix after the last directory separator, so they land beside the word
         ' list: C:\a\words.txt gives C:\a\CiKu_words.txt and C:\a\Left_words.txt.
-        Dim cikuFile As String = wordsFile.Insert(wordsFile.LastIndexOf("\") + 1, "CiKu_")
+        Dim cikuFile As String = wordsFile.Insert(wordsFile.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1, "CiKu_")
 
-        leftFile = wordsFile.Insert(wordsFile.LastIndexOf("\") + 1, "Left_")
+        leftFile = wordsFile.Insert(wordsFile.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1, "Left_")
         Dim Lines() As String
         Lines = Nothing
 
@@ -54,8 +54,8 @@ Partial Public Class Form1_mci1
         writeWords2file(wrds, cikuFile)
         writeLeftWords2file(wrdsLeft, leftFile)
         MsgBox("已完成转换！" & vbCr & _
-               "转换后的词库文件名是：" & cikuFile.Substring(cikuFile.LastIndexOf("\") + 1) & vbCr & _
-               "由于没找到词义而未转换的词保存在：" & leftFile.Substring(leftFile.LastIndexOf("\") + 1))
+               "转换后的词库文件名是：" & cikuFile.Substring(cikuFile.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1) & vbCr & _
+               "由于没找到词义而未转换的词保存在：" & leftFile.Substring(leftFile.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1))
 
         If IO.Directory.Exists("c:\mentor_ciku") = True Then
             Dim yesOrNo As DialogResult = MsgBox("是否复制一个词库副本到词库文件夹？", MsgBoxStyle.YesNo, _
@@ -63,8 +63,8 @@ Partial Public Class Form1_mci1
             If yesOrNo = Windows.Forms.DialogResult.Yes Then
                 ' File.Copy is called without overwrite, so an existing copy with the same name
                 ' throws, and nothing here catches it.
-                File.Copy(cikuFile, "c:\mentor_ciku\" & cikuFile.Substring(cikuFile.LastIndexOf("\") + 1))
-                MsgBox("词库文件 " & cikuFile.Substring(cikuFile.LastIndexOf("\") + 1) & " 的一个副本复制到" & vbCr & _
+                File.Copy(cikuFile, "c:\mentor_ciku\" & cikuFile.Substring(cikuFile.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1))
+                MsgBox("词库文件 " & cikuFile.Substring(cikuFile.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1) & " 的一个副本复制到" & vbCr & _
                 "c:\mentor_ciku 文件夹。")
 
             End If

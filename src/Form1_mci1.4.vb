@@ -229,10 +229,10 @@ Partial Public Class Form1_mci1
                 Dim dictionaryFile As String
                 dictionaryFile = System.Windows.Forms.Application.StartupPath & "\dictionary.txt"
                 ' "C:\x\words.txt" becomes "C:\x\CiKu_words.txt", and Left_ the same way. With no
-                ' backslash, LastIndexOf gives -1, so the prefix goes at the start.
-                Dim outputFileName As String = fileName1.Insert(fileName1.LastIndexOf("\") + 1, "CiKu_")
+                ' directory separator, LastIndexOf gives -1, so the prefix goes at the start.
+                Dim outputFileName As String = fileName1.Insert(fileName1.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1, "CiKu_")
 
-                Dim outputLeftFileName As String = fileName1.Insert(fileName1.LastIndexOf("\") + 1, "Left_")
+                Dim outputLeftFileName As String = fileName1.Insert(fileName1.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1, "Left_")
 
                 Dim tmpAll() As String = Nothing
                 countLines(dictionaryFile, tmpAll)
@@ -254,16 +254,16 @@ Partial Public Class Form1_mci1
 
 
                 MsgBox("已保存并完成转换！" & vbCr & "生词保存到：" & fileName1 & vbCr & _
-                "转换后的词库文件名是：" & outputFileName.Substring(outputFileName.LastIndexOf("\") + 1) & vbCr & _
-                "由于没找到词义而未转换的词保存在：" & outputLeftFileName.Substring(outputLeftFileName.LastIndexOf("\") + 1))
+                "转换后的词库文件名是：" & outputFileName.Substring(outputFileName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1) & vbCr & _
+                "由于没找到词义而未转换的词保存在：" & outputLeftFileName.Substring(outputLeftFileName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1))
 
                 If IO.Directory.Exists("c:\mentor_ciku") = True Then
                     Dim jj = MsgBox("是否复制一个词库副本到词库文件夹？", MsgBoxStyle.YesNo, "添加词库")
                     If jj = MsgBoxResult.Yes Then
                         ' File.Copy does not overwrite, so an existing copy with the same name
                         ' throws. The Catch below then shows that message.
-                        File.Copy(outputFileName, "c:\mentor_ciku\" & outputFileName.Substring(outputFileName.LastIndexOf("\") + 1))
-                        MsgBox("词库文件 " & outputFileName.Substring(outputFileName.LastIndexOf("\") + 1) & " 的一个副本复制到" & vbCr & "c:\mentor_ciku 文件夹。")
+                        File.Copy(outputFileName, "c:\mentor_ciku\" & outputFileName.Substring(outputFileName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1))
+                        MsgBox("词库文件 " & outputFileName.Substring(outputFileName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1) & " 的一个副本复制到" & vbCr & "c:\mentor_ciku 文件夹。")
                     End If
                 End If
 

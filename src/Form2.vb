@@ -184,7 +184,7 @@ Public Class Form2
                 Case "pelt.txt"
                     ' Sets the working directory to the folder of presentFile so the relative
                     ' names below resolve next to it.
-                    Directory.SetCurrentDirectory(Form1.presentFile.Substring(0, Form1.presentFile.LastIndexOf("\")))
+                    Directory.SetCurrentDirectory(Form1.presentFile.Substring(0, Form1.presentFile.LastIndexOf(IO.Path.DirectorySeparatorChar)))
                     ' Label3 holds the wrong-answer count; when it is "0", spelt.txt is left
                     ' unchanged.
                     If Not Me.Label3.Text = "0" Then                            '如果拼写错误不为零，把错误单词从spelt.txt移到seen.txt
@@ -196,16 +196,16 @@ Public Class Form2
                     End If
                     Exit Sub
                 Case "seen.txt"
-                    Directory.SetCurrentDirectory(Form1.presentFile.Substring(0, Form1.presentFile.LastIndexOf("\")))
+                    Directory.SetCurrentDirectory(Form1.presentFile.Substring(0, Form1.presentFile.LastIndexOf(IO.Path.DirectorySeparatorChar)))
                     speltFile = "spelt.txt"
                 Case "sten.txt"
-                    Directory.SetCurrentDirectory(Form1.presentFile.Substring(0, Form1.presentFile.LastIndexOf("\")))
+                    Directory.SetCurrentDirectory(Form1.presentFile.Substring(0, Form1.presentFile.LastIndexOf(IO.Path.DirectorySeparatorChar)))
                     speltFile = "spelt.txt"
                 Case "oken.txt"
-                    Directory.SetCurrentDirectory(Form1.presentFile.Substring(0, Form1.presentFile.LastIndexOf("\")))
+                    Directory.SetCurrentDirectory(Form1.presentFile.Substring(0, Form1.presentFile.LastIndexOf(IO.Path.DirectorySeparatorChar)))
                     speltFile = "spelt.txt"
                 Case "nown.txt"
-                    Directory.SetCurrentDirectory(Form1.presentFile.Substring(0, Form1.presentFile.LastIndexOf("\")))
+                    Directory.SetCurrentDirectory(Form1.presentFile.Substring(0, Form1.presentFile.LastIndexOf(IO.Path.DirectorySeparatorChar)))
                     speltFile = "spelt.txt"
 
                 Case Else                                           '存入myFiles\spelt.txt里

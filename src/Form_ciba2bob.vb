@@ -55,17 +55,17 @@ Public Class Form_ciba2bob
                 readAFile(ciukuFile, wordList)       ' read a file into a structure 
                 ' The prefix goes in front of the file name, so "C:\a\words.txt" with "CiKu_"
                 ' becomes "C:\a\CiKu_words.txt".
-                fileOutput = ciukuFile.Insert(ciukuFile.LastIndexOf("\") + 1, Me.TextBox1.Text) ' create name of output file (with full path)
+                fileOutput = ciukuFile.Insert(ciukuFile.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1, Me.TextBox1.Text) ' create name of output file (with full path)
                 writeAFile(fileOutput, wordList)     ' write the content of a structure to a file.
 
                 ' copy the file fileOutput to c:\mentor_ciku folder
                 If System.IO.Directory.Exists("c:\mentor_ciku") Then
-                    Dim result = MsgBox("是否复制一个词库" + fileOutput.Substring(fileOutput.LastIndexOf("\") + 1) + "的副本到词库文件夹？", MsgBoxStyle.YesNo, "添加词库")
+                    Dim result = MsgBox("是否复制一个词库" + fileOutput.Substring(fileOutput.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1) + "的副本到词库文件夹？", MsgBoxStyle.YesNo, "添加词库")
                     If result = MsgBoxResult.Yes Then
                         ' File.Copy does not overwrite. If the target exists it throws, the loop
                         ' ends, and the remaining selected files are not converted.
-                        File.Copy(fileOutput, "c:\mentor_ciku\" + fileOutput.Substring(fileOutput.LastIndexOf("\") + 1))
-                        MsgBox("词库文件 " + fileOutput.Substring(fileOutput.LastIndexOf("\") + 1) + " 的一个副本复制到" + vbCr + "c:\mentor_ciku 文件夹。")
+                        File.Copy(fileOutput, "c:\mentor_ciku\" + fileOutput.Substring(fileOutput.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1))
+                        MsgBox("词库文件 " + fileOutput.Substring(fileOutput.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1) + " 的一个副本复制到" + vbCr + "c:\mentor_ciku 文件夹。")
                     End If
                 End If
 

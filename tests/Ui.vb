@@ -34,16 +34,53 @@ Public Module Ui
         work.Add(Sub()
                      Messages.Clear()
                      answers.Clear()
+                     Dim folder As String = IO.Directory.GetCurrentDirectory()
                      Try
                          body()
                      Catch ex As Exception
                          failure = ex
                      Finally
+                         resetForms()
+                         IO.Directory.SetCurrentDirectory(folder)
                          done.Set()
                      End Try
                  End Sub)
-        done.Wait()
+        If Not done.Wait(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("the test body did not finish: " & String.Join(" | ", Messages))
         If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    ''' <summary>Drops the default form instances, so that the next test starts from new ones.</summary>
+    Private Sub resetForms()
+        For Each p As PropertyInfo In GetType(SyraTo.My.MyProject.MyForms).GetProperties()
+            If GetType(Form).IsAssignableFrom(p.PropertyType) Then
+                Dim field As FieldInfo = GetType(SyraTo.My.MyProject.MyForms).GetField("m_" & p.Name)
+                If field IsNot Nothing AndAlso field.GetValue(SyraTo.My.MyProject.Forms) IsNot Nothing Then p.SetValue(SyraTo.My.MyProject.Forms, Nothing)
+            End If
+        Next
+        Pump(50)
+    End Sub
+
+    ''' <summary>A new folder holding myfiles\known.txt, seen.txt and spelt.txt, and the given files.</summary>
+    Public Function NewLibrary(ParamArray files() As String) As String
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "syrato-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(IO.Path.Combine(folder, "myfiles"))
+        For Each name As String In New String() {"known.txt", "seen.txt", "spelt.txt"}
+            IO.File.WriteAllText(IO.Path.Combine(folder, "myfiles", name), "")
+        Next
+        For k As Integer = 0 To files.Length - 2 Step 2
+            IO.File.WriteAllText(IO.Path.Combine(folder, files(k)), files(k + 1))
+        Next
+        Return folder
+    End Function
+
+    ''' <summary>Types text into a box as the keyboard does: each key goes through KeyPress and is entered unless handled.</summary>
+    Public Sub Type(ByVal box As TextBoxBase, ByVal text As String)
+        Dim onKeyPress As MethodInfo = GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic)
+        For Each ch As Char In text
+            Dim e As New KeyPressEventArgs(ch)
+            onKeyPress.Invoke(box, New Object() {e})
+            If Not e.Handled Then box.SelectedText = ch
+        Next
     End Sub
 
     ''' <summary>Queues the answer for the next modal window that opens.</summary>
@@ -73,13 +110,20 @@ Public Module Ui
     End Sub
 
     Private Sub answerModal(ByVal sender As Object, ByVal e As EventArgs)
+        ' A dialog form may be shown again (file dialogs keep theirs), so it is answered anew then.
+        seen.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f) Then
                 seen.Add(f)
                 Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                 If text IsNot Nothing Then Messages.Add(CStr(text.GetValue(f)))
                 If answers.Count > 0 Then
-                    answers.Dequeue()(f)
+                    Try
+                        answers.Dequeue()(f)
+                    Catch ex As Exception
+                        Messages.Add("answer failed: " & ex.Message)
+                        f.DialogResult = DialogResult.Cancel
+                    End Try
                 Else
                     f.DialogResult = DialogResult.Cancel
                 End If
