@@ -16,7 +16,7 @@ Partial Public Class Form1_mci1
     Dim thenum As New Random
     Dim okla As Boolean
     Dim originalFile As String
-    Dim doc As XmlDocument
+    Dim doc As New XmlDocument
     Dim thisOne As String
     Dim sentence1 As String
     Dim sentence2 As String

@@ -50,7 +50,7 @@ Partial Public Class Form1_mci1
         End If
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         字幕文件ToolStripMenuItem.Enabled = False
         字幕文件二SToolStripMenuItem.Enabled = False
         enableGroupbox1()
@@ -313,8 +313,8 @@ Partial Public Class Form1_mci1
             srtContent = theReader.ReadLine
         End While
 
-        ' Trims the array to the last filled slot.
-        ReDim Preserve srtArrary(totalRow)
+        ' totalRow is one past the last filled slot, so the array ends at totalRow - 1.
+        ReDim Preserve srtArrary(totalRow - 1)
 
         theReader.Close()
 

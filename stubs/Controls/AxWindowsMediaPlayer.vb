@@ -120,7 +120,15 @@ Namespace AxWMPLib
                 Ctlcontrols.stop()
                 urlValue = value
                 currentMedia.durationValue = WaveFile.Duration(value)
-                If settings.autoStart Then Ctlcontrols.play()
+                ' As in the real control, the media opens and starts playing after the setter returns.
+                If settings.autoStart Then
+                    Dim opening As New Timer With {.Interval = 1}
+                    AddHandler opening.Tick, Sub()
+                                                 opening.Dispose()
+                                                 If urlValue = value Then Ctlcontrols.play()
+                                             End Sub
+                    opening.Start()
+                End If
             End Set
         End Property
 
