@@ -950,6 +950,7 @@ Public Class Form1
         Do While Not streamRead.Peek < 0
             tempString = streamRead.ReadToEnd
         Loop
+        streamRead.Close()
 
         Dim doc As New XmlDocument
         doc.LoadXml(tempString)
@@ -986,6 +987,8 @@ Public Class Form1
 13:         Do While Not streamRead.Peek < 0
 14:             tempString = streamRead.ReadToEnd
 15:         Loop
+            ' Closing releases the connection; Mono keeps it busy until then, and a third lookup would wait.
+            streamRead.Close()
 
             doc = New XmlDocument
             doc.LoadXml(tempString)
@@ -1020,6 +1023,7 @@ Public Class Form1
         Do While Not streamRead.Peek < 0
             tempString = streamRead.ReadToEnd
         Loop
+        streamRead.Close()
 
         Dim doc As New XmlDocument
         doc.LoadXml(tempString)
@@ -1048,6 +1052,8 @@ Public Class Form1
 13:         Do While Not streamRead.Peek < 0
 14:             tempString = streamRead.ReadToEnd
 15:         Loop
+            ' Closing releases the connection; Mono keeps it busy until then, and a third lookup would wait.
+            streamRead.Close()
 
             doc = New XmlDocument
             doc.LoadXml(tempString)
