@@ -89,6 +89,9 @@ Public Class Form_mci2
     End Sub
 
     Private Sub Form_mci2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Timer2 waits for the media's length, reads the lrc and hands on to Timer4 and Timer5.
+        AxWindowsMediaPlayer1.URL = mp3Filename
+        Timer2.Enabled = True
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         AxWindowsMediaPlayer1.Ctlcontrols.pause()

@@ -29,14 +29,14 @@ Public Class LicenceTests
                    Forms.Form1.电影院MToolStripMenuItem.PerformClick()
                    Assert.Equal({"您还未注册成功，请先注册再使用此功能！", "您还未注册成功，请先注册再使用此功能！"}, Ui.Messages.ToArray())
 
-                   ' Here "c:\密钥.byte" is a file of that very name in the current folder (the check opens
-                   ' "C:\..." too); cp writes the names as they are, where the path mapping would not.
+                   ' Where the check looks on this platform: File.Exists finds a file named "c:\密钥.byte" in
+                   ' the current folder (cp writes that name as it is), and the FileStream maps "C:\密钥.byte"
+                   ' to 密钥.byte in a folder named "C:".
                    Dim bad(127) As Byte
                    Call New Random(7).NextBytes(bad)
-                   File.WriteAllBytes(Path.Combine(folder, "bad.bin"), bad)
-                   For Each name As String In {"c:\密钥.byte", "C:\密钥.byte"}
-                       Process.Start(New ProcessStartInfo("cp", "bad.bin """ & name & """") With {.UseShellExecute = False}).WaitForExit()
-                   Next
+                   Directory.CreateDirectory(Path.Combine(folder, "C:"))
+                   File.WriteAllBytes(Path.Combine(folder, "C:", "密钥.byte"), bad)
+                   Process.Start(New ProcessStartInfo("cp", "C:/密钥.byte ""c:\密钥.byte""") With {.UseShellExecute = False}).WaitForExit()
                    Assert.True(File.Exists("c:\密钥.byte"))
                    Assert.False(Forms.Form_verifyKeyFile.doDecryptWithPublicKey())
                    Forms.Form1.电影院MToolStripMenuItem.PerformClick()
