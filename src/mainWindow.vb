@@ -32,6 +32,14 @@ Public Class mainWindow
         Return Nothing
     End Function
 
+    ''' <summary>
+    ''' Both practices need a word list; without one this says so in the words of Form1's 打开 handler.
+    ''' </summary>
+    Private Function wordFileChosen() As Boolean
+        If wordFile Is Nothing Then MsgBox("您未选择词库文件，请重新选择！")
+        Return wordFile IsNot Nothing
+    End Function
+
     Private Sub NumericUpDown1_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumericUpDown1.ValueChanged
         degree = NumericUpDown1.Value
     End Sub
@@ -42,10 +50,7 @@ Public Class mainWindow
     End Sub
 
     Private Sub Button2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
-        If wordFile Is Nothing Then
-            MsgBox("您未选择词库文件，请重新选择！")
-            Exit Sub
-        End If
+        If Not wordFileChosen() Then Exit Sub
         ' Hidden before the quiz starts, because a refused list shows this form again.
         Form1.Show()
         Me.Hide()
@@ -53,10 +58,7 @@ Public Class mainWindow
     End Sub
 
     Private Sub Button3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click
-        If wordFile Is Nothing Then
-            MsgBox("您未选择词库文件，请重新选择！")
-            Exit Sub
-        End If
+        If Not wordFileChosen() Then Exit Sub
         Me.Hide()
         Form1.doSpellingWithAfileAndDegree(wordFile, degree)
     End Sub
