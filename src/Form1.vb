@@ -134,7 +134,7 @@ Public Class Form1
             If dr = MsgBoxResult.Yes Then
                 saveAndExit()
             End If
-            End
+            initializeAndReturn()
         End If
 
     End Sub
@@ -175,7 +175,7 @@ Public Class Form1
             If dr = MsgBoxResult.Yes Then
                 saveAndExit()
             End If
-            End
+            initializeAndReturn()
         End If
     End Sub
 
@@ -289,11 +289,11 @@ Public Class Form1
         End While
         objReader.Close()
 
-        ' ReDim takes an Integer bound, so lineCounter / 2 - 1 is rounded. For example, 10 lines
-        ' give bound 4, which is 5 slots. The count includes blank lines, so slots past the last
-        ' filled pair stay Nothing.
-        ReDim worden(lineCounter / 2 - 1)      '确定了词库的长度
-        ReDim wordcn(lineCounter / 2 - 1)
+        ' One slot for every two lines, rounded up so that a last word with no meaning line has
+        ' one: 10 lines give bound 4 and 7 lines bound 3. The count includes blank lines, so slots
+        ' past the last filled pair stay Nothing.
+        ReDim worden((lineCounter + 1) \ 2 - 1)      '确定了词库的长度
+        ReDim wordcn((lineCounter + 1) \ 2 - 1)
         objReader = System.IO.File.OpenText(filename)
         '-----每循环一次，读取两行-----
 
@@ -923,6 +923,7 @@ Public Class Form1
             contentString = objWC.DownloadString(url)
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return ""
         End Try
         Dim doc As New XmlDocument
 

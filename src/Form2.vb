@@ -151,12 +151,13 @@ Public Class Form2
     End Sub
 
     Private Sub findOutIndex(ByRef anArray() As Integer, ByRef indexOfString As Integer, ByRef n As Integer)
-        Dim randomNum As New Random
+        ' One generator for the whole form: new ones made in a fast loop share a time seed.
+        Static randomNum As New Random
         Dim indexNum As Integer
         ' Only slots n to Length-2 can be drawn (the upper bound is exclusive), so the last letter
         ' of a word always stays visible. For "apple" with 3 hidden, three of "appl" become @ and
         ' "e" stays.
-        indexNum = randomNum.Next(n, anArray.Length - 1) '其中Random的参数为整数，返回n到anArray.Length-1之间的一个随机的一个整数，包括n，但是不包括anArray.Length-1。需要注意：每次运行的时候都会产生，相同的序列
+        indexNum = randomNum.Next(n, anArray.Length - 1) '其中Random的参数为整数，返回n到anArray.Length-1之间的一个随机的一个整数，包括n，但是不包括anArray.Length-1。
         '返回随机数,范围在N--anArray.Length-1之间
         indexOfString = anArray(indexNum)       '进过swap之后，数组变为随机数组形式
         '使用swap函数对n和indexNum的对应值进行交换
@@ -191,9 +192,9 @@ Public Class Form2
                         Form1.deleteWordsFromFile(Form1.wrongWorden, Form1.wrongWordcn, "spelt.txt")
                         Form1.putWordsToFile(Form1.wrongWorden, Form1.wrongWordcn, "seen.txt")
                         MsgBox("恭喜您，您已经完成了练习！" & Chr(10) & wrongWordIndex & "个错误单词存从splet.txt文件中删除。" & Chr(10) & "并保存到 seen.txt 中。")
-                        Call initializeForm2()
-                        Call Form1.initializeAndReturn()
                     End If
+                    Call initializeForm2()
+                    Call Form1.initializeAndReturn()
                     Exit Sub
                 Case "seen.txt"
                     Directory.SetCurrentDirectory(Form1.presentFile.Substring(0, Form1.presentFile.LastIndexOf(IO.Path.DirectorySeparatorChar)))
@@ -209,7 +210,8 @@ Public Class Form2
                     speltFile = "spelt.txt"
 
                 Case Else                                           '存入myFiles\spelt.txt里
-                    ' This path is relative to whatever the current directory is at this moment.
+                    ' Relative to the word list's folder, as in the cases above.
+                    Directory.SetCurrentDirectory(Form1.presentFile.Substring(0, Form1.presentFile.LastIndexOf(IO.Path.DirectorySeparatorChar)))
                     speltFile = "myfiles\spelt.txt"
             End Select
 
@@ -229,6 +231,8 @@ Public Class Form2
     End Sub
 
     Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
+        ' Backspace and other control keys edit the box; they are not letters to check.
+        If Char.IsControl(e.KeyChar) Then Exit Sub
         If Me.TextBox1.Text.Length <= theWorden.Length Then         '在TextBox1里，从键盘输入的字母串的长度，如果还不足单词长度的话，
 
             ' The typed key is compared with the letter at the caret; a wrong key is not entered

@@ -42,7 +42,7 @@ Public Class Form_ciba2bob
         ' Show dialog
         Dim ciukuFile As String
         Try
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             For Each ciukuFile In Me.OpenFileDialog1.FileNames()
                 ' Both counters must be reset for every file: readAFile stops at wordNum and
                 ' writeAFile writes up to i.
@@ -88,12 +88,15 @@ Public Class Form_ciba2bob
         ' find beginning of a word
         Do
             str = objreader.ReadLine()
-            ' Every line must be non-empty, because Substring(0, 1) throws on an empty string.
-            oneChar = str.Substring(0, 1) '从第0位开始截取，截取长度为1，即当str="+pupil（小学生）"时，s=“+”
-            If oneChar.ToString = "+" Then
-                num = num + 1 ' count # of words
+            ' A blank line, or the Nothing of an empty file, has no first character and is skipped.
+            If str <> Nothing Then
+                oneChar = str.Substring(0, 1) '从第0位开始截取，截取长度为1，即当str="+pupil（小学生）"时，s=“+”
+                If oneChar.ToString = "+" Then
+                    num = num + 1 ' count # of words
+                End If
             End If
         Loop While objreader.Peek <> -1      '不是文件末尾时执行循环体，当文件末尾时，peek将返回-1
+        objreader.Close()
 
     End Sub
 
@@ -110,7 +113,7 @@ Public Class Form_ciba2bob
         str = Sr.ReadLine()  '调用StreamReader的Ser.ReadLine方法逐行读取，知道文件尾空，返回string类的数据str 如str="++Pupil"，初时先读取一行
 
         ' find beginning of a word
-        oneChar = str.Substring(0, 1) '取首字符，如str="+pupil（小学生）"时，oneChar=“+”
+        If str <> Nothing Then oneChar = str.Substring(0, 1) '取首字符，如str="+pupil（小学生）"时，oneChar=“+”
 
         ' Lines starting with "+" hold the English word, lines starting with "\" or "#" are added
         ' to the Chinese text, and "&" ends the entry.
@@ -139,6 +142,9 @@ Public Class Form_ciba2bob
 
             ' escape the blank line at the end of a word
             str = Sr.ReadLine()
+            While str = "" And Sr.Peek <> -1
+                str = Sr.ReadLine()
+            End While
             ' At end of file ReadLine returns Nothing, so oneChar keeps its old value and the Peek
             ' check ends the loop.
             If str <> Nothing Then
@@ -153,8 +159,8 @@ Public Class Form_ciba2bob
     Private Sub writeAFile(ByVal Afile As String, ByVal anArray() As word)
         Dim j As Integer = 0
         Dim objFileStream As StreamWriter = File.CreateText(Afile)
-        ' Writes two lines per entry, English then Chinese.
-        For j = 0 To i
+        ' Writes two lines per entry, English then Chinese, for the i entries read.
+        For j = 0 To i - 1
             objFileStream.WriteLine(anArray(j).line1)
             objFileStream.WriteLine(anArray(j).line2)
         Next

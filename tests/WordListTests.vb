@@ -60,10 +60,15 @@ Public Class WordListTests
     Public Sub QuizOrdersAndSessionEnd()
         Ui.Run(Sub()
                    Dim list As String = Path.Combine(Ui.NewLibrary("words.txt", sixPairs), "words.txt")
-                   ' Reverse: the last pair comes first.
+                   ' Reverse: the last pair comes first. The last answer on Button1 or Button2 also returns.
                    startQuiz(list, 2)
                    Assert.True(Ui.WaitFor(Function() Forms.Form1.Label1.Text = "mountain"))
-                   Forms.Form1.Button15.PerformClick()
+                   For k As Integer = 1 To 6
+                       Assert.True(Ui.WaitFor(Function() Not Forms.Form1.Timer1.Enabled))
+                       If k = 6 Then Ui.Reply(DialogResult.No)
+                       If k Mod 2 = 0 Then Forms.Form1.Button2.PerformClick() Else Forms.Form1.Button1.PerformClick()
+                   Next
+                   Assert.True(Forms.mainWindow.Visible)
                    ' Randomly: every word once, then the session ends through Button3 or Button4.
                    startQuiz(list, 3)
                    Dim shown As New List(Of String)
@@ -141,6 +146,15 @@ Public Class WordListTests
                    Assert.Contains("seen.txt", Ui.Messages.Last())
                    Assert.DoesNotContain("apple", File.ReadAllLines(Path.Combine(folder, "myfiles", "spelt.txt")))
                    Assert.Equal({"apple", "苹果"}, File.ReadAllLines(Path.Combine(folder, "myfiles", "seen.txt")).Where(Function(l) l <> "").ToArray())
+
+                   ' With no wrong word, the spelt.txt drill also closes and returns.
+                   startSpelling(Path.Combine(folder, "myfiles", "spelt.txt"), 10, False)
+                   f2 = Forms.Form2
+                   For Each w As String In {"cat", "dog", "river", "mountain"}
+                       Ui.Type(f2.TextBox1, w)
+                   Next
+                   Assert.True(f2.IsDisposed)
+                   Assert.True(Forms.mainWindow.Visible)
                End Sub)
     End Sub
 
@@ -150,13 +164,16 @@ Public Class WordListTests
                    Dim entries As String = "+apple" & vbLf & "#n. 苹果" & vbLf & "\果实" & vbLf & "&" & vbLf & "+book" & vbLf & "#书" & vbLf & "&" & vbLf &
                                            "+cat" & vbLf & "#猫" & vbLf & "&" & vbLf
                    Dim more As String = "+dog" & vbLf & "#狗" & vbLf & "&" & vbLf & "+river" & vbLf & "\河" & vbLf & "&" & vbLf
-                   Dim folder As String = Ui.NewLibrary("one.txt", entries, "two.txt", more)
+                   ' Blank lines between entries, and an empty file, convert too.
+                   Dim gaps As String = "+cat" & vbLf & "#猫" & vbLf & "&" & vbLf & vbLf & "+dog" & vbLf & "#狗" & vbLf & "&" & vbLf & vbLf
+                   Dim folder As String = Ui.NewLibrary("one.txt", entries, "two.txt", more, "gaps.txt", gaps, "empty.txt", "")
                    Forms.Form_ciba2bob.Show()
                    Forms.Form_ciba2bob.TextBox1.Text = "CiKu_"
-                   Ui.ChooseFile(Forms.Form_ciba2bob.OpenFileDialog1, """one.txt"" ""two.txt""")
+                   Ui.ChooseFile(Forms.Form_ciba2bob.OpenFileDialog1, """one.txt"" ""two.txt"" ""gaps.txt"" ""empty.txt""")
                    Forms.Form_ciba2bob.OpenFileDialog1.InitialDirectory = folder
                    Forms.Form_ciba2bob.Button1.PerformClick()
-                   Assert.Equal("已成功转换2个文件", Ui.Messages.Last())
+                   Assert.Equal("已成功转换4个文件", Ui.Messages.Last())
+                   Assert.Equal({"cat", "猫", "dog", "狗"}, File.ReadAllLines(Path.Combine(folder, "CiKu_gaps.txt")))
                    Dim one As String() = File.ReadAllLines(Path.Combine(folder, "CiKu_one.txt"))
                    Assert.Equal({"apple", "n. 苹果果实", "book", "书", "cat", "猫"}, one.Take(6).ToArray())
                    Assert.Equal({"dog", "狗", "river", "河"}, File.ReadAllLines(Path.Combine(folder, "CiKu_two.txt")).Take(4).ToArray())
@@ -210,6 +227,12 @@ Public Class WordListTests
                    Assert.Equal(3, count)
                    Assert.Equal({"one", "two", "three"}, en.Take(3).ToArray())
                    Assert.Equal({"一", "二", Nothing}, cn.Take(3).ToArray())
+                   ' An odd line count ends in a word with no meaning line.
+                   File.WriteAllText(Path.Combine(folder, "odd.txt"), "one" & vbLf & "一" & vbLf & "two" & vbLf & "二" & vbLf & "three" & vbLf & "三" & vbLf & "four")
+                   count = 0
+                   Forms.Form1.ReadAFile(Path.Combine(folder, "odd.txt"), en, cn, count)
+                   Assert.Equal(4, count)
+                   Assert.Equal("four", en(3))
                End Sub)
     End Sub
 
