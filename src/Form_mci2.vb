@@ -17,7 +17,7 @@ Public Class Form_mci2
         Dim sr As System.IO.StreamReader = System.IO.File.OpenText(lrcFilename)
         Dim i As Integer = 0
         Dim s As String = ""
-        Do
+        Do Until sr.Peek = -1
             s = sr.ReadLine
             If s.Length > 10 Then
                 ' Only lines longer than 10 characters shaped like "[dd:ss.xx]word" count, the
@@ -38,9 +38,9 @@ Public Class Form_mci2
                     i = i + 1
                 End If
             End If
-        Loop Until sr.Peek = -1
+        Loop
         ' The last word has no following line, so it ends 0.1 s before the media length.
-        lrcArray(i - 1).timeEnd = mp3Lenth - 0.1
+        If i > 0 Then lrcArray(i - 1).timeEnd = mp3Lenth - 0.1
         sr.Close()
     End Sub
     Private Sub countLrc(ByVal lrcfilename As String, ByRef arrary() As wordAndTime)

@@ -64,19 +64,19 @@ Public Class turnInHomework
         order = Dialog2.order
 
         join = "&"
-        ' Values are joined in order as they stand, e.g. "p_1=12&p_2=...&p_9=3".
-        postData = p_1 & task_ID & join & _
-                    p_2 & file_name & join & _
-                    p_3 & StudentsWordCount & join & _
-                    p_4 & days_limit & join & _
-                    p_5 & class_ID & join & _
-                    p_6 & AttendClassCount & join & _
-                    p_7 & Homeworkscores & join & _
-                    p_8 & label13Value & join & _
-                    p_9 & order
+        ' Values are URL-encoded (UTF-8) and joined in order, e.g. "p_1=12&p_2=...&p_9=3".
+        postData = p_1 & Net.WebUtility.UrlEncode(task_ID) & join & _
+                    p_2 & Net.WebUtility.UrlEncode(file_name) & join & _
+                    p_3 & Net.WebUtility.UrlEncode(StudentsWordCount) & join & _
+                    p_4 & Net.WebUtility.UrlEncode(days_limit) & join & _
+                    p_5 & Net.WebUtility.UrlEncode(class_ID) & join & _
+                    p_6 & Net.WebUtility.UrlEncode(AttendClassCount) & join & _
+                    p_7 & Net.WebUtility.UrlEncode(Homeworkscores) & join & _
+                    p_8 & Net.WebUtility.UrlEncode(label13Value) & join & _
+                    p_9 & Net.WebUtility.UrlEncode(order)
 
-        type = "Content-Type: application/x-www-form-urlencoded" & Chr(10) & Chr(13)
-        length = System.Text.Encoding.ASCII.GetBytes(postData)
+        type = "Content-Type: application/x-www-form-urlencoded" & vbCrLf
+        length = System.Text.Encoding.UTF8.GetBytes(postData)
         ' Passing post data makes the browser send a POST instead of a GET. The result page
         ' replaces the current page in the same browser, so the login session from the first step
         ' is kept.
