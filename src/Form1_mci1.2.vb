@@ -14,14 +14,13 @@ Partial Public Class Form1_mci1
         Dim mentorBob4file As XmlElement = doc.DocumentElement
 
         Dim mediaFile As XmlElement
-        ' Elements are found again by tag name only, so this namespace URI does not affect reading
-        ' them back.
-        mediaFile = doc.CreateElement("mediaFile", "http://tempuri.org/metorBob4.xsd")
+        ' Children share the root's namespace; elements are found again by tag name only.
+        mediaFile = doc.CreateElement("mediaFile", "http://tempuri.org/mentorBob4.xsd")
         mediaFile.InnerText = AxWindowsMediaPlayer1.URL
         mentorBob4file.AppendChild(mediaFile)
 
         Dim scripts As XmlElement
-        scripts = doc.CreateElement("scripts", "http://tempuri.org/metorBob4.xsd")
+        scripts = doc.CreateElement("scripts", "http://tempuri.org/mentorBob4.xsd")
         Dim script As XmlElement
         Dim wordIndex As XmlElement
         Dim marked As XmlElement
@@ -33,13 +32,13 @@ Partial Public Class Form1_mci1
         ' Index 0 is saved too, although it is not counted or shown as a sentence, so a reload
         ' gives back an array of the same length.
         For i As Integer = 0 To srtArray.Length - 1
-            script = doc.CreateElement("script", "http://tempuri.org/metorBob4.xsd")
-            wordIndex = doc.CreateElement("wordIndex", "http://tempuri.org/metorBob4.xsd")
-            marked = doc.CreateElement("marked", "http://tempuri.org/metorBob4.xsd")
-            word = doc.CreateElement("word", "http://tempuri.org/metorBob4.xsd")
-            word2 = doc.CreateElement("word2", "http://tempuri.org/metorBob4.xsd")
-            timeBegin = doc.CreateElement("timeBegin", "http://tempuri.org/metorBob4.xsd")
-            timeEnd = doc.CreateElement("timeEnd", "http://tempuri.org/metorBob4.xsd")
+            script = doc.CreateElement("script", "http://tempuri.org/mentorBob4.xsd")
+            wordIndex = doc.CreateElement("wordIndex", "http://tempuri.org/mentorBob4.xsd")
+            marked = doc.CreateElement("marked", "http://tempuri.org/mentorBob4.xsd")
+            word = doc.CreateElement("word", "http://tempuri.org/mentorBob4.xsd")
+            word2 = doc.CreateElement("word2", "http://tempuri.org/mentorBob4.xsd")
+            timeBegin = doc.CreateElement("timeBegin", "http://tempuri.org/mentorBob4.xsd")
+            timeEnd = doc.CreateElement("timeEnd", "http://tempuri.org/mentorBob4.xsd")
 
             wordIndex.InnerText = srtArray(i).wordIndex
             ' marked is stored as text and converted back on load, so its text form must stay
@@ -63,10 +62,10 @@ Partial Public Class Form1_mci1
 
 
         Dim newWords As XmlElement
-        newWords = doc.CreateElement("newWords", "http://tempuri.org/metorBob4.xsd")
+        newWords = doc.CreateElement("newWords", "http://tempuri.org/mentorBob4.xsd")
         Dim newWord As XmlElement
         For i As Integer = 0 To ListBox1.Items.Count - 1
-            newWord = doc.CreateElement("newWord", "http://tempuri.org/metorBob4.xsd")
+            newWord = doc.CreateElement("newWord", "http://tempuri.org/mentorBob4.xsd")
             newWord.InnerText = ListBox1.Items(i).ToString
             newWords.AppendChild(newWord)
         Next
@@ -119,7 +118,7 @@ Partial Public Class Form1_mci1
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim it As String = Nothing
         Dim i As Integer = 0
-        If ListBox1.Items.Count = 0 Then Exit Sub
+        If ListBox1.Items.Count = 0 Or ContextMenuStrip1.Items.Count = 0 Then Exit Sub
         ' The first entry of the list that Button1_MouseHover builds is the one played.
         it = ContextMenuStrip1.Items.Item(0).Text
         ' Items read "第N句". For "第12句", IndexOf("句") is 3 and Substring(1, 2) gives "12".
@@ -138,7 +137,7 @@ Partial Public Class Form1_mci1
     Private Sub 媒体文件MToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 媒体文件MToolStripMenuItem.Click
         '媒体文件
         Try
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             AxWindowsMediaPlayer1.URL() = OpenFileDialog1.FileName()
             字幕文件ToolStripMenuItem.Enabled = True
             字幕文件二SToolStripMenuItem.Enabled = True
@@ -150,14 +149,13 @@ Partial Public Class Form1_mci1
 
     Private Sub 字幕文件ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 字幕文件ToolStripMenuItem.Click
         '字幕文件
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         Try
             srtFilename = OpenFileDialog1.FileName()
             Dim temp As String
-            ' The extension is the three characters after the last dot, and the comparison is
-            ' case-sensitive. Fewer than three characters makes Substring throw, which the Catch
-            ' reports.
-            temp = srtFilename.Substring(srtFilename.LastIndexOf(".") + 1, 3)
+            ' The extension is the three characters after the last dot, in any case. Fewer than
+            ' three characters makes Substring throw, which the Catch reports.
+            temp = srtFilename.Substring(srtFilename.LastIndexOf(".") + 1, 3).ToLower
             If temp = "lrc" Then
                 '用户选了一个.lrc文件，转成srt文件
                 lrcFilename = srtFilename
@@ -209,7 +207,7 @@ Partial Public Class Form1_mci1
     Private Sub 字幕文件二SToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 字幕文件二SToolStripMenuItem.Click
 
 
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         Try
             srt2Filename = OpenFileDialog1.FileName()
 
@@ -236,7 +234,7 @@ Partial Public Class Form1_mci1
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         '播放某句
-        If srtArray IsNot Nothing And TextBox2.Text <> "" And CInt(TextBox2.Text) >= 1 And CInt(TextBox2.Text) < srtArray.Length Then
+        If srtArray IsNot Nothing AndAlso TextBox2.Text <> "" AndAlso CInt(TextBox2.Text) >= 1 AndAlso CInt(TextBox2.Text) < srtArray.Length Then
             ' No Timer2 is started here, so playback runs on past the sentence end, unlike
             ' playTheSentence.
             AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = srtArray(CInt(TextBox2.Text)).timeBegin
@@ -386,7 +384,7 @@ Partial Public Class Form1_mci1
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         ' The upper bound is also compared as text against Length - 1.
-        If TextBox2.Text <> "" And TextBox2.Text <> CStr(srtArray.Length - 1) And srtArray IsNot Nothing Then
+        If srtArray IsNot Nothing AndAlso TextBox2.Text <> "" AndAlso TextBox2.Text <> CStr(srtArray.Length - 1) Then
             TextBox2.Text = CStr(CInt(TextBox2.Text) + 1)
             TextBox1.Text = TextBox2.Text
             TextBox3.Text = TextBox2.Text
@@ -447,7 +445,7 @@ Partial Public Class Form1_mci1
             '读入以前的学习记录
             OpenFileDialog1.Title = "打开以前保存的XML格式的学习记录"
             OpenFileDialog1.Filter = "XML文件(*.xml)|*.xml"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             originalFile = OpenFileDialog1.FileName()
             ' An empty name also leaves originalFile empty, so the next full save asks for a file
             ' name.
@@ -527,7 +525,7 @@ Partial Public Class Form1_mci1
                 SaveFileDialog1.Title = "生词表将保存为TXT文件，请取名"
                 SaveFileDialog1.Filter = "TXT文件(*.txt)|*.txt"
                 SaveFileDialog1.DefaultExt = "txt"
-                SaveFileDialog1.ShowDialog()
+                If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
                 Dim filename As String = SaveFileDialog1.FileName()
 
                 If filename = "" Then Exit Sub

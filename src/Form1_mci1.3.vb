@@ -24,7 +24,7 @@ Partial Public Class Form1_mci1
                "请先打开要转换的文本文件")
         OpenFileDialog1.Title = "打开一行一个英文单词的文本文件"
         OpenFileDialog1.Filter = "文本文件(*.txt)|*.txt"
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         Dim wordsFile As String = OpenFileDialog1.FileName
         Dim leftFile As String
@@ -112,8 +112,9 @@ Partial Public Class Form1_mci1
         AxWindowsMediaPlayer1.Ctlcontrols.pause()
     End Sub
     Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
-        ' The clip comes from TextBox2's line, but the choices are built from TextBox1's line.
-        playTheSentence(srtArray, CInt(TextBox2.Text))
+        ' The clip and the choices both come from TextBox1's line.
+        If srtArray Is Nothing OrElse Not IsNumeric(TextBox1.Text) Then Exit Sub
+        playTheSentence(srtArray, CInt(TextBox1.Text))
         get4sentence(thisOne, sentence1, sentence2, sentence3)
         put4sentencesON(thisOne, sentence1, sentence2, sentence3)
     End Sub
@@ -145,7 +146,7 @@ Partial Public Class Form1_mci1
 
     Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
         ' Stepping forward stops at the last index, Length - 1.
-        If srtArray IsNot Nothing AndAlso TextBox2.Text <> "" And TextBox2.Text <> CStr(srtArray.Length - 1) Then
+        If srtArray IsNot Nothing AndAlso TextBox2.Text <> "" AndAlso TextBox2.Text <> CStr(srtArray.Length - 1) Then
             TextBox2.Text = CInt(TextBox2.Text) + 1
             TextBox1.Text = TextBox2.Text
             playTheSentence(srtArray, CInt(TextBox2.Text))
@@ -454,6 +455,7 @@ Partial Public Class Form1_mci1
 
         ' With CheckBox4 checked, playback resumes from where it is instead of replaying the line;
         ' new choices are drawn either way.
+        If srtArray Is Nothing OrElse Not IsNumeric(TextBox1.Text) Then Exit Sub
         If Not (CheckBox4.Checked) Then
             playTheSentence(srtArray, CInt(TextBox1.Text))
         Else
@@ -473,7 +475,7 @@ Partial Public Class Form1_mci1
         Try
             OpenFileDialog1.Title = "打开以前保存的XML格式的学习记录"
             OpenFileDialog1.Filter = "XML文件(*.xml)|*.xml"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             originalFile = OpenFileDialog1.FileName
             ' An empty file name ends the load without touching the current record.
             If String.IsNullOrEmpty(originalFile) Then
@@ -572,9 +574,9 @@ Partial Public Class Form1_mci1
         Try
             srtFilename = fileName
             Dim x As String
-            ' The three characters after the last dot are compared with matching case, so "LRC"
-            ' loads nothing new; fewer than three characters throws and the Catch reports it.
-            x = srtFilename.Substring(srtFilename.LastIndexOf(".") + 1, 3)
+            ' The three characters after the last dot are compared in any case, so "LRC" loads as
+            ' lrc; fewer than three characters throws and the Catch reports it.
+            x = srtFilename.Substring(srtFilename.LastIndexOf(".") + 1, 3).ToLower
             If x = "lrc" Then
 
                 lrcFilename = srtFilename

@@ -149,20 +149,20 @@ Partial Public Class Form1_mci1
            "<mentorBob4file xmlns=""http://tempuri.org/mentorBob4.xsd""></mentorBob4file>")
         Dim Root As XmlElement
         Root = doc.DocumentElement
-        Dim mediaFileElem As XmlElement = doc.CreateElement("mediaFile", "http://tempuri.org/metorBob4.xsd")
+        Dim mediaFileElem As XmlElement = doc.CreateElement("mediaFile", "http://tempuri.org/mentorBob4.xsd")
         mediaFileElem.InnerText = AxWindowsMediaPlayer1.URL
         Root.AppendChild(mediaFileElem)
-        Dim scriptsElem As XmlElement = doc.CreateElement("scripts", "http://tempuri.org/metorBob4.xsd")
+        Dim scriptsElem As XmlElement = doc.CreateElement("scripts", "http://tempuri.org/mentorBob4.xsd")
         Dim cur As Integer
         For cur = 0 To srtArray.Length - 1
 
-            Dim scriptElem As XmlElement = doc.CreateElement("script", "http://tempuri.org/metorBob4.xsd")
-            Dim wordIndexElem As XmlElement = doc.CreateElement("wordIndex", "http://tempuri.org/metorBob4.xsd")
-            Dim markedElem As XmlElement = doc.CreateElement("marked", "http://tempuri.org/metorBob4.xsd")
-            Dim wordElem As XmlElement = doc.CreateElement("word", "http://tempuri.org/metorBob4.xsd")
-            Dim word2Elem As XmlElement = doc.CreateElement("word2", "http://tempuri.org/metorBob4.xsd")
-            Dim timeBeginElem As XmlElement = doc.CreateElement("timeBegin", "http://tempuri.org/metorBob4.xsd")
-            Dim timeEndElem As XmlElement = doc.CreateElement("timeEnd", "http://tempuri.org/metorBob4.xsd")
+            Dim scriptElem As XmlElement = doc.CreateElement("script", "http://tempuri.org/mentorBob4.xsd")
+            Dim wordIndexElem As XmlElement = doc.CreateElement("wordIndex", "http://tempuri.org/mentorBob4.xsd")
+            Dim markedElem As XmlElement = doc.CreateElement("marked", "http://tempuri.org/mentorBob4.xsd")
+            Dim wordElem As XmlElement = doc.CreateElement("word", "http://tempuri.org/mentorBob4.xsd")
+            Dim word2Elem As XmlElement = doc.CreateElement("word2", "http://tempuri.org/mentorBob4.xsd")
+            Dim timeBeginElem As XmlElement = doc.CreateElement("timeBegin", "http://tempuri.org/mentorBob4.xsd")
+            Dim timeEndElem As XmlElement = doc.CreateElement("timeEnd", "http://tempuri.org/mentorBob4.xsd")
             wordIndexElem.InnerText = srtArray(cur).wordIndex
             markedElem.InnerText = srtArray(cur).marked
             wordElem.InnerText = srtArray(cur).word
@@ -179,9 +179,9 @@ Partial Public Class Form1_mci1
 
         Next
         Root.AppendChild(scriptsElem)
-        Dim newWordsElem As XmlElement = doc.CreateElement("newWords", "http://tempuri.org/metorBob4.xsd")
+        Dim newWordsElem As XmlElement = doc.CreateElement("newWords", "http://tempuri.org/mentorBob4.xsd")
         For cur = 0 To ListBox1.Items.Count - 1
-            Dim newWordElem As XmlElement = doc.CreateElement("newWord", "http://tempuri.org/metorBob4.xsd")
+            Dim newWordElem As XmlElement = doc.CreateElement("newWord", "http://tempuri.org/mentorBob4.xsd")
             newWordElem.InnerText = ListBox1.Items(cur).ToString
             newWordsElem.AppendChild(newWordElem)
         Next
@@ -195,7 +195,7 @@ Partial Public Class Form1_mci1
             SaveFileDialog1.Title = "学习记录将保存为XML文件，请取名"
             SaveFileDialog1.Filter = "XML文件(*.xml)|*.xml"
             SaveFileDialog1.DefaultExt = "xml"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             If SaveFileDialog1.FileName Is Nothing Or SaveFileDialog1.FileName = "" Then
                 MsgBox("您没有为将要保存的学习记录文件取名")
             Else
@@ -212,7 +212,7 @@ Partial Public Class Form1_mci1
                 SaveFileDialog1.Title = "生词表将保存为TXT文件，请取名"
                 SaveFileDialog1.Filter = "TXT文件(*.txt)|*.txt"
                 SaveFileDialog1.DefaultExt = "txt"
-                SaveFileDialog1.ShowDialog()
+                If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
                 Dim fileName1 As String = SaveFileDialog1.FileName
                 If fileName1 Is Nothing OrElse fileName1 = "" Then Exit Sub
 
@@ -333,7 +333,7 @@ Partial Public Class Form1_mci1
         Try
             OpenFileDialog1.Title = "打开一个存放生词表的文件"
             OpenFileDialog1.Filter = "TXT文件(*.txt)|*.txt"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             wordsFile = OpenFileDialog1.FileName
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -362,7 +362,7 @@ Partial Public Class Form1_mci1
                         Dim found As Boolean = False
                         For i1 = 0 To c1.Length - 1
                             If c1(i1) Is Nothing = False Then
-                                If w2.Trim = c1(i1).Trim Then
+                                If w2.Trim.ToLower = c1(i1).Trim Then
                                     found = True
                                     Exit For
                                 End If
@@ -372,7 +372,7 @@ Partial Public Class Form1_mci1
                             ' The array grows by one for each new distinct token. The linear
                             ' search above makes this quadratic in the number of distinct words.
                             ReDim Preserve c1(c1.Length)
-                            c1(c1.Length - 1) = w2.Trim
+                            c1(c1.Length - 1) = w2.Trim.ToLower
                         End If
                     End If
                 Next
@@ -381,9 +381,10 @@ Partial Public Class Form1_mci1
         ListBox1.Items.Clear()
         For Each w3 In w1
             For Each w4 In c1
-                ' The file line is lower-cased and trimmed only for comparison. The untrimmed
-                ' original line is what gets listed. c1 entries keep their case.
-                If w4 = w3.Trim.ToLower Then
+                ' The file line is lower-cased and trimmed only for comparison, against the
+                ' lower-cased c1 entries. The untrimmed original line is what gets listed; a blank
+                ' line does not match the empty first entry.
+                If w4 = w3.Trim.ToLower AndAlso w4 <> "" Then
                     ListBox1.Items.Add(w3)
                     c3 = c3 + 1
                 End If
@@ -430,8 +431,8 @@ Partial Public Class Form1_mci1
             level = 0
         End If
 
-        ' CInt throws on non-numeric text in TextBox3. There is no Try here.
-        If CInt(TextBox3.Text) >= 1 And CInt(TextBox3.Text) <= srtArray.Length - 1 Then
+        ' Nothing happens without a subtitle or a sentence number in TextBox3.
+        If srtArray IsNot Nothing AndAlso IsNumeric(TextBox3.Text) AndAlso CInt(TextBox3.Text) >= 1 AndAlso CInt(TextBox3.Text) <= srtArray.Length - 1 Then
             playTheSentence(srtArray, CInt(TextBox3.Text))
             phase = srtArray(CInt(TextBox3.Text)).word
             RichTextBox3.Text = displayTheCoveredSentence(phase, level)
@@ -481,7 +482,8 @@ Partial Public Class Form1_mci1
                 ' positions i to the end, and the chosen index is swapped into position i, so no
                 ' word is picked twice.
                 For i = 0 To toShow
-                    Dim randomGen As New Random()
+                    ' One generator for all picks: new ones made in a fast loop share a time seed.
+                    Static randomGen As New Random()
                     Dim employeeName As String = Nothing
                     Dim displayRandom As Integer = -1
                     displayRandom = randomGen.Next(i, numbers.Length)
@@ -548,7 +550,7 @@ Partial Public Class Form1_mci1
         Else
             level = 0
         End If
-        If CInt(TextBox3.Text) >= 1 And CInt(TextBox3.Text) <= srtArray.Length - 1 Then
+        If srtArray IsNot Nothing AndAlso IsNumeric(TextBox3.Text) AndAlso CInt(TextBox3.Text) >= 1 AndAlso CInt(TextBox3.Text) <= srtArray.Length - 1 Then
             playTheSentence(srtArray, CInt(TextBox3.Text))
             phase = srtArray(CInt(TextBox3.Text)).word
             RichTextBox3.Text = displayTheCoveredSentence(phase, level)
@@ -582,7 +584,7 @@ Partial Public Class Form1_mci1
         End If
 
         ' Steps back one sentence. The lower bound 2 keeps the number at 1 or above.
-        If CInt(TextBox3.Text) >= 2 And CInt(TextBox3.Text) <= srtArray.Length - 1 Then
+        If srtArray IsNot Nothing AndAlso IsNumeric(TextBox3.Text) AndAlso CInt(TextBox3.Text) >= 2 AndAlso CInt(TextBox3.Text) <= srtArray.Length - 1 Then
             TextBox3.Text = CInt(TextBox3.Text) - 1
             playTheSentence(srtArray, CInt(TextBox3.Text))
             phase = srtArray(CInt(TextBox3.Text)).word
@@ -619,7 +621,7 @@ Partial Public Class Form1_mci1
 
         ' Steps forward one sentence. The upper bound Length - 2 keeps the number at Length - 1 or
         ' below.
-        If CInt(TextBox3.Text) >= 1 And CInt(TextBox3.Text) <= srtArray.Length - 2 Then
+        If srtArray IsNot Nothing AndAlso IsNumeric(TextBox3.Text) AndAlso CInt(TextBox3.Text) >= 1 AndAlso CInt(TextBox3.Text) <= srtArray.Length - 2 Then
             TextBox3.Text = CInt(TextBox3.Text) + 1
             playTheSentence(srtArray, CInt(TextBox3.Text))
             phase = srtArray(CInt(TextBox3.Text)).word

@@ -54,7 +54,7 @@ Partial Public Class Form1_mci1
                 ' The menu is rebuilt from scratch so it lists exactly the sentences marked now.
                 ContextMenuStrip2.Items.Clear()
                 Dim entery As Integer = 0
-                For Each srtArray(entery) In srtArray
+                For entery = 0 To srtArray.Length - 1
                     If srtArray(entery).marked Then
                         ContextMenuStrip2.Items.Add("第" & srtArray(entery).wordIndex & "句")
                     End If
@@ -113,7 +113,7 @@ Partial Public Class Form1_mci1
 
                 ContextMenuStrip2.Items.Clear()
                 Dim entery As Integer = 0
-                For Each srtArray(entery) In srtArray
+                For entery = 0 To srtArray.Length - 1
                     If srtArray(entery).marked Then
                         ContextMenuStrip2.Items.Add("第" & srtArray(entery).wordIndex & "句")
                     End If
@@ -193,10 +193,10 @@ Partial Public Class Form1_mci1
 
     Private Sub StopRecord()
         With AxMMControl1
-            ' Save writes the recording to the FileName given at Open and has to come before
-            ' Close, which releases the device for the next Open.
-            .Command = "Save"
+            ' Recording stops first; Save then writes it to the FileName given at Open and has to
+            ' come before Close, which releases the device for the next Open.
             .Command = "Stop"
+            .Command = "Save"
             .Command = "Close"
         End With
         Label15.Visible = False
@@ -283,6 +283,7 @@ Partial Public Class Form1_mci1
         AxWindowsMediaPlayer1.Ctlcontrols.play()
     End Sub
     Private Sub Button29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button29.Click
+        If srtArray Is Nothing OrElse Not IsNumeric(TextBox4.Text) Then Exit Sub
         currentSentenceNum = CInt(TextBox4.Text.Trim())
         ' In VB an empty string equals Nothing here, so a cancelled folder dialog still counts as
         ' unset.
@@ -301,6 +302,7 @@ Partial Public Class Form1_mci1
     End Sub
 
     Private Sub Button31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button31.Click
+        If srtArray Is Nothing OrElse Not IsNumeric(TextBox4.Text) Then Exit Sub
         playCurrentRecording(TextBox4.Text.Trim())
     End Sub
 
@@ -456,7 +458,7 @@ Partial Public Class Form1_mci1
         ' Disabling makes each timer fire once per sentence; the next record call turns it on
         ' again.
         RecorderTimer.Enabled = False
-        If CInt(TextBox4.Text) < srtArray.Length - 1 Then
+        If currentSentenceNum < srtArray.Length - 1 Then
             ' CheckBox8 chains recording through the following sentences; Button39 unchecks it so
             ' the chain stops after the current sentence.
             If CheckBox8.Checked Then
@@ -480,8 +482,9 @@ Partial Public Class Form1_mci1
         ' CheckBox9 chains playback to the next sentence's recording; Button32 unchecks it and
         ' stops playback at once.
         If CheckBox9.Checked And TextBox4.Text < srtArray.Length - 1 Then
-
-            playCurrentRecording(1 + CDbl(TextBox4.Text))
+            ' The box moves on with the chain, so the next tick plays the sentence after this one.
+            TextBox4.Text = 1 + CDbl(TextBox4.Text)
+            playCurrentRecording(TextBox4.Text)
         End If
     End Sub
 

@@ -81,7 +81,7 @@ Partial Public Class Form1_mci1
 
         srtContent = ""
 
-        Do
+        Do While theReader.Peek <> -1
             srtContent = theReader.ReadLine
 
             ' Lines of 10 characters or fewer are skipped. This keeps Substring(9, 1) in range and
@@ -109,11 +109,11 @@ Partial Public Class Form1_mci1
                 End If
             End If
 
-        Loop While theReader.Peek <> -1
+        Loop
 
         ' The last line has no following tag to end it, so it is shown for 10 seconds after it
         ' begins.
-        srtArray(srtArray.Length - 1).timeEnd = srtArray(srtArray.Length - 1).timeBegin + 10
+        If srtArray.Length > 0 Then srtArray(srtArray.Length - 1).timeEnd = srtArray(srtArray.Length - 1).timeBegin + 10
 
         theReader.Close()
     End Sub
@@ -277,7 +277,8 @@ Partial Public Class Form1_mci1
 
         srtContent = theReader.ReadLine
 
-        While theReader.Peek <> -1
+        ' Runs until ReadLine finds the end, so a caption on the very last line is kept too.
+        While srtContent IsNot Nothing
 
             If isNumber(srtContent) Then '行号
                 srtArrary(totalRow).wordIndex = totalRow
@@ -292,7 +293,10 @@ Partial Public Class Form1_mci1
                     srtArrary(totalRow).timeBegin = beginBase
                     srtArrary(totalRow).timeEnd = endBase
                 Else
-                    totalRow = totalRow - 1 '不成样子的记录放弃
+                    '不成样子的记录放弃: its text lines are skipped, and the next block reuses the slot
+                    Do
+                        srtContent = theReader.ReadLine
+                    Loop While srtContent <> ""
                 End If
             ElseIf srtContent <> "" Then '字幕文本
                 '多行合并，直到文本结束

@@ -104,6 +104,7 @@ Public Class CinemaTests
                    ' Button1 lists the sentences holding the selected word in ContextMenuStrip1.
                    c.ListBox1.Items.Add("going")
                    c.ListBox1.SelectedIndex = 0
+                   c.Button1.PerformClick()
                    raise(c.Button1, "OnMouseHover", EventArgs.Empty)
                    Assert.Equal({"第2句", "第3句"}, c.ContextMenuStrip1.Items.Cast(Of ToolStripItem).Select(Function(m) m.Text).ToArray())
                    clickMenuItem(c.Button1, c.ContextMenuStrip1, 1)
@@ -232,6 +233,28 @@ Public Class CinemaTests
                    c.Button32.PerformClick()
                    Assert.False(c.CheckBox9.Checked)
                    Assert.Equal("closed", c.AxMMControl1.Command)
+
+                   ' Two captions of the same text leave the number boxes on sentence 1; both chains still
+                   ' step on and stop after the last sentence.
+                   File.WriteAllText(Path.Combine(folder, "same.srt"), "1" & vbLf & "00:00:01,000 --> 00:00:02,000" & vbLf & "Say it again" & vbLf & vbLf &
+                                                                      "2" & vbLf & "00:00:02,500 --> 00:00:03,500" & vbLf & "Say it again" & vbLf & vbLf)
+                   c.subtitle1_in(Path.Combine(folder, "same.srt"))
+                   c.Button34.PerformClick()
+                   raise(c.GroupBox1, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                   c.CheckBox8.Checked = True
+                   File.Delete(Path.Combine(records, "2.wav"))
+                   c.Button29.PerformClick()
+                   Assert.True(Ui.WaitFor(Function() File.Exists(Path.Combine(records, "2.wav")) AndAlso Not c.Label15.Visible))
+                   Ui.Pump(500)
+                   Assert.Equal("1", c.TextBox4.Text)
+                   Assert.Single(Ui.Messages)
+                   raise(c.GroupBox2, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                   c.CheckBox9.Checked = True
+                   c.Button31.PerformClick()
+                   Assert.True(Ui.WaitFor(Function() c.AxWindowsMediaPlayer1.Ctlcontrols.currentPosition >= 2.5))
+                   Assert.True(Ui.WaitFor(Function() Not c.playRecTimer.Enabled))
+                   Ui.Pump(300)
+                   Assert.False(c.playRecTimer.Enabled)
                End Sub)
     End Sub
 
@@ -307,6 +330,55 @@ Public Class CinemaTests
     End Sub
 
     <Fact>
+    Public Sub DrillButtonsWaitForASubtitle()
+        Ui.Run(Sub()
+                   Dim c As SyraTo.Form1_mci1 = Forms.Form1_mci1
+                   c.Show()
+                   For Each b As Button In {c.Button4, c.Button6, c.Button18, c.Button14, c.Button17, c.Button23, c.Button26, c.Button27, c.Button28, c.Button29, c.Button31}
+                       b.PerformClick()
+                   Next
+                   c.TextBox2.Text = "2"
+                   c.Button6.PerformClick()
+                   c.Button18.PerformClick()
+                   Assert.Equal("2", c.TextBox2.Text)
+                   Assert.Empty(Ui.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CancelledFileDialogsTouchNoFile()
+        Ui.Run(Sub()
+                   Dim folder As String = openCinema()
+                   Dim c As SyraTo.Form1_mci1 = Forms.Form1_mci1
+                   Dim film As String = Path.Combine(folder, "film.wav")
+                   Dim filmBytes As Byte() = File.ReadAllBytes(film)
+                   c.ListBox1.Items.Add("river")
+                   ' The open dialog last chose the film; cancelling it picks nothing.
+                   c.学习记录RToolStripMenuItem.PerformClick()
+                   c.打开学习记录ToolStripMenuItem.PerformClick()
+                   c.导入生词表ToolStripMenuItem.PerformClick()
+                   c.Translate()
+                   c.全部保存SToolStripMenuItem.PerformClick()
+                   Assert.Equal(filmBytes, File.ReadAllBytes(film))
+                   Assert.False(File.Exists(Path.Combine(folder, "CiKu_film.wav")))
+                   Assert.Equal({"river"}, c.ListBox1.Items.Cast(Of String).ToArray())
+                   ' The save dialog last chose another file; cancelling it writes nothing.
+                   Dim words As String = Path.Combine(folder, "new.txt")
+                   Ui.ChooseFile(c.SaveFileDialog1, words)
+                   c.Button20.PerformClick()
+                   c.Button19.PerformClick()
+                   Assert.Equal({"river"}, File.ReadAllLines(words))
+                   Dim record As String = Path.Combine(folder, "study.xml")
+                   Ui.ChooseFile(c.SaveFileDialog1, record)
+                   c.Button19.PerformClick()
+                   Dim saved As String = File.ReadAllText(record)
+                   c.Button20.PerformClick()
+                   c.保存生词NToolStripMenuItem.PerformClick()
+                   Assert.Equal(saved, File.ReadAllText(record))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SubtitleParsers()
         Ui.Run(Sub()
                    Dim lrc As String = "[ti:song]" & vbLf & "[00:01.00]First line here" & vbLf & "[00:04.50]Second line here" & vbLf & "[00:08.25]Third line" & vbLf & "[xx:00.00]not a tag" & vbLf
@@ -328,6 +400,12 @@ Public Class CinemaTests
                    c.TextBox2.Text = "1"
                    c.Button3.PerformClick()
                    Assert.Equal("Kepttwo lines", c.RichTextBox1.Text)
+                   ' The last caption counts when the file ends right after its text.
+                   File.WriteAllText(Path.Combine(folder, "last.srt"), "1" & vbLf & "00:00:01,000 --> 00:00:02,000" & vbLf & "Only line")
+                   c.subtitle1_in(Path.Combine(folder, "last.srt"))
+                   Assert.Equal("共1句", c.Label3.Text)
+                   c.Button3.PerformClick()
+                   Assert.Equal("Only line", c.RichTextBox1.Text)
                    ' A second subtitle whose times differ does not match.
                    c.subtitle1_in(Path.Combine(folder, "bad.srt").Replace("bad.srt", "a.lrc"))
                    c.subtitle2_in(Path.Combine(folder, "other.srt"))

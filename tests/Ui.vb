@@ -115,6 +115,8 @@ Public Module Ui
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f) Then
                 seen.Add(f)
+                RemoveHandler f.VisibleChanged, AddressOf forget
+                AddHandler f.VisibleChanged, AddressOf forget
                 Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                 If text IsNot Nothing Then Messages.Add(CStr(text.GetValue(f)))
                 If answers.Count > 0 Then
@@ -129,6 +131,11 @@ Public Module Ui
                 End If
             End If
         Next
+    End Sub
+
+    ''' <summary>A dialog that closes is answered again when it shows again, even before the next tick.</summary>
+    Private Sub forget(ByVal sender As Object, ByVal e As EventArgs)
+        If Not CType(sender, Form).Visible Then seen.Remove(CType(sender, Form))
     End Sub
 
     ''' <summary>Lets the forms run (timers, events) for this long.</summary>
