@@ -1,8 +1,6 @@
-Imports System.io
-Imports System.Resources
+Imports System.IO
 Imports System.Xml
 Partial Public Class Form1_mci1
-    Inherits System.Windows.Forms.Form
 
     Private Sub 全部保存SToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 全部保存SToolStripMenuItem.Click
 

@@ -1,10 +1,7 @@
 Imports System.IO
 Imports System.Xml
 
-Imports System.Security.Cryptography
-Imports System.Text
 Partial Public Class Form1_mci1
-    Inherits System.Windows.Forms.Form
 
     Dim srtArray() As Form_mci2.wordAndTime
     Dim srtArray2() As Form_mci2.wordAndTime

@@ -1,8 +1,5 @@
 Imports System.IO
-Imports System.Threading
-Imports System.Runtime.InteropServices
 Partial Public Class Form1_mci1
-    Inherits System.Windows.Forms.Form
 
     Friend WithEvents RichTextBox2 As System.Windows.Forms.RichTextBox
     Friend WithEvents TextBox2 As System.Windows.Forms.TextBox

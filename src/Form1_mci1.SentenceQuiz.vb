@@ -1,8 +1,6 @@
 Imports System.IO
 Imports System.Xml
-Imports System.Text
 Partial Public Class Form1_mci1
-    Inherits System.Windows.Forms.Form
 
     Private Sub writeLeftWords2file(ByVal array() As String, ByVal filename As String)
         Dim i As Integer = 0

@@ -1,8 +1,6 @@
 Imports System.IO
-Imports AxWMPLib
 
 Partial Public Class Form1_mci1
-    Inherits System.Windows.Forms.Form
 
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents Button33 As System.Windows.Forms.Button
