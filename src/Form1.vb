@@ -58,11 +58,10 @@ Public Class Form1
             Dim dr As MsgBoxResult
             ' Label12 shows the number of answered words, so "0" means there is nothing to save.
             If Label12.Text <> "0" Then
-                ' Style 4 shows Yes and No buttons.
                 dr = MsgBox("恭喜您，您已经完成了此次练习！" & vbCr &
                                           "请选择是否保存本次练习的状态？" & vbCr &
                                           "如果您选择是：软件将把已出现的生词从源文件中删除并分别保存到，" & vbCr &
-                                          "了解（myfiles\known.txt）和见过(myfiles\seen.txt)中。", 4, "保存并退出")
+                                          "了解（myfiles\known.txt）和见过(myfiles\seen.txt)中。", MsgBoxStyle.YesNo, "保存并退出")
                 If dr = MsgBoxResult.Yes Then
                     saveAndExit()
                 End If
@@ -129,7 +128,7 @@ Public Class Form1
             dr = MsgBox("恭喜您，您已经完成了此次练习！" & vbCr &
                         "请选择是否保存本次练习的状态？" & vbCr &
                         "如果您选择是：软件将把已出现的生词从源文件中删除并分别保存到，" & vbCr &
-                        "了解（myfiles\known.txt）和见过(myfiles\seen.txt)中。", 4, "保存并退出")
+                        "了解（myfiles\known.txt）和见过(myfiles\seen.txt)中。", MsgBoxStyle.YesNo, "保存并退出")
             If dr = MsgBoxResult.Yes Then
                 saveAndExit()
             End If
@@ -170,7 +169,7 @@ Public Class Form1
             dr = MsgBox("恭喜您，您已经完成了此次练习！" & vbCr &
                         "请选择是否保存本次练习的状态？" & vbCr &
                         "如果您选择是：软件将把已出现的生词从源文件中删除并分别保存到，" & vbCr &
-                        "了解（myfiles\known.txt）和见过(myfiles\seen.txt)中。", 4, "保存并退出")
+                        "了解（myfiles\known.txt）和见过(myfiles\seen.txt)中。", MsgBoxStyle.YesNo, "保存并退出")
             If dr = MsgBoxResult.Yes Then
                 saveAndExit()
             End If
@@ -211,7 +210,7 @@ Public Class Form1
             dr = MsgBox("恭喜您，您已经完成了此次练习！" & vbCr &
                         "请选择是否保存本次练习的状态？" & vbCr &
                         "如果您选择是：软件将把已出现的生词从源文件中删除并分别保存到，" & vbCr &
-                        "了解（myfiles\known.txt）和见过(myfiles\seen.txt)中。", 4, "保存并退出")
+                        "了解（myfiles\known.txt）和见过(myfiles\seen.txt)中。", MsgBoxStyle.YesNo, "保存并退出")
             If dr = MsgBoxResult.Yes Then
                 saveAndExit()
             End If
@@ -251,7 +250,7 @@ Public Class Form1
             dr = MsgBox("恭喜您，您已经完成了此次练习！" & vbCr &
                         "请选择是否保存本次练习的状态？" & vbCr &
                         "如果您选择是：软件将把已出现的生词从源文件中删除并分别保存到，" & vbCr &
-                        "了解（myfiles\known.txt）和见过(myfiles\seen.txt)中。", 4, "保存并退出")
+                        "了解（myfiles\known.txt）和见过(myfiles\seen.txt)中。", MsgBoxStyle.YesNo, "保存并退出")
             If dr = MsgBoxResult.Yes Then
                 saveAndExit()
             End If
@@ -570,8 +569,8 @@ Public Class Form1
     ''' In this build it only shows a notice; no file is written.
     ''' </summary>
     Private Sub saveAndExit()
-        MsgBox("正式版可以将正确、错误的词汇自动分类。" & Chr(13) &
-               "大大提高记忆效率！" & Chr(13) &
+        MsgBox("正式版可以将正确、错误的词汇自动分类。" & vbCr &
+               "大大提高记忆效率！" & vbCr &
                "试用版不能分类。", MsgBoxStyle.OkOnly)
     End Sub
 
@@ -614,15 +613,15 @@ Public Class Form1
             dr = MsgBox("恭喜您，您已经完成了此次练习！" & vbCr &
                                       "请选择是否保存本次练习的状态？" & vbCr &
                                       "如果您选择是：软件将把已出现的生词从源文件中删除并分别保存到，" & vbCr &
-                                      "了解（myfiles\known.txt）和见过(myfiles\seen.txt)中。", 4, "保存并退出")
+                                      "了解（myfiles\known.txt）和见过(myfiles\seen.txt)中。", MsgBoxStyle.YesNo, "保存并退出")
             If dr = MsgBoxResult.Yes Then
                 saveAndExit()
             End If
         End If
 
         Dim answer As MsgBoxResult
-        ' Style 3 shows Yes, No and Cancel, and anything but Yes returns to mainWindow.
-        answer = MsgBox("是否将练习结果提交到启明英语网？", 3, "提交作业")
+        ' Anything but Yes returns to mainWindow.
+        answer = MsgBox("是否将练习结果提交到启明英语网？", MsgBoxStyle.YesNoCancel, "提交作业")
         If answer = vbYes Then
             uploadData()
         Else
@@ -660,7 +659,7 @@ Public Class Form1
                 ' list's folder. The path must contain a directory separator.
                 Directory.SetCurrentDirectory(presentFile.Substring(0, presentFile.LastIndexOf(IO.Path.DirectorySeparatorChar)))
 
-                response = MsgBox("是否删除此词库中已经记住的单词?", 4, "删除已学单词")
+                response = MsgBox("是否删除此词库中已经记住的单词?", MsgBoxStyle.YesNo, "删除已学单词")
 
                 If response = MsgBoxResult.Yes Then
                     slimAFile(presentFile, "myfiles\known.txt")
@@ -700,7 +699,7 @@ Public Class Form1
                     Case "pelt.txt"
                     Case Else
                         Directory.SetCurrentDirectory(presentFile.Substring(0, presentFile.LastIndexOf(IO.Path.DirectorySeparatorChar)))
-                        response = MsgBox("是否删除此词库中已经会拼的单词?", 4, "删除会拼单词")
+                        response = MsgBox("是否删除此词库中已经会拼的单词?", MsgBoxStyle.YesNo, "删除会拼单词")
                         If response = MsgBoxResult.Yes Then
                             slimAFile(presentFile, "myfiles\spelt.txt")
                         End If
@@ -788,7 +787,7 @@ Public Class Form1
             Case Else
                 Directory.SetCurrentDirectory(presentFile.Substring(0, presentFile.LastIndexOf(IO.Path.DirectorySeparatorChar)))
 
-                response = MsgBox("是否删除此词库中已经记住的单词?", 4, "删除已学单词")
+                response = MsgBox("是否删除此词库中已经记住的单词?", MsgBoxStyle.YesNo, "删除已学单词")
 
                 If response = MsgBoxResult.Yes Then
                     MsgBox("试用版不能删除已学的单词")
@@ -845,7 +844,7 @@ Public Class Form1
             dr = MsgBox("恭喜您，您已经完成了此次练习！" & vbCr &
                         "请选择是否保存本次练习的状态？" & vbCr &
                         "如果您选择是：软件将把已出现的生词从源文件中删除并分别保存到，" & vbCr &
-                        "了解（myfiles\known.txt）和见过(myfiles\seen.txt)中。", 4, "保存并退出")
+                        "了解（myfiles\known.txt）和见过(myfiles\seen.txt)中。", MsgBoxStyle.YesNo, "保存并退出")
             If dr = MsgBoxResult.Yes Then
                 saveAndExit()
             End If
@@ -868,7 +867,7 @@ Public Class Form1
             Case Else
                 Directory.SetCurrentDirectory(presentFile.Substring(0, presentFile.LastIndexOf(IO.Path.DirectorySeparatorChar)))
 
-                response = MsgBox("是否删除此词库中已经会拼的单词?", 4, "删除会拼单词")
+                response = MsgBox("是否删除此词库中已经会拼的单词?", MsgBoxStyle.YesNo, "删除会拼单词")
 
                 If response = MsgBoxResult.Yes Then
                     MsgBox("注册后，可以删除已学单词，避免重复劳动，学习效率更高")
@@ -971,22 +970,22 @@ Public Class Form1
     ''' element in brackets.
     ''' </summary>
     Public Sub getPronounceInfoFromNet(ByVal word As String, ByRef pronounce As String, ByRef sound As String)
-1:      Dim tempString As String = ""
-2:      Dim httpCS As HttpWebRequest
-3:      Dim httpRP As HttpWebResponse
+        Dim tempString As String = ""
+        Dim httpCS As HttpWebRequest
+        Dim httpRP As HttpWebResponse
         Try
-4:          Dim streamReceive As Stream
-5:          httpCS = WebRequest.Create("http://dict-co.iciba.com/api/dictionary.php?w=" & word)
-6:          Dim streamRead As StreamReader
-7:          httpCS.Method = "GET"
-8:          httpRP = httpCS.GetResponse
-9:          Dim doc As XmlDocument
-10:         streamReceive = httpRP.GetResponseStream
-11:         streamRead = New StreamReader(streamReceive)
-12:         Dim x, pronounce_local As XmlNodeList
-13:         Do While Not streamRead.Peek < 0
-14:             tempString = streamRead.ReadToEnd
-15:         Loop
+            Dim streamReceive As Stream
+            httpCS = WebRequest.Create("http://dict-co.iciba.com/api/dictionary.php?w=" & word)
+            Dim streamRead As StreamReader
+            httpCS.Method = "GET"
+            httpRP = httpCS.GetResponse
+            Dim doc As XmlDocument
+            streamReceive = httpRP.GetResponseStream
+            streamRead = New StreamReader(streamReceive)
+            Dim x, pronounce_local As XmlNodeList
+            Do While Not streamRead.Peek < 0
+                tempString = streamRead.ReadToEnd
+            Loop
             ' Closing releases the connection; Mono keeps it busy until then, and a third lookup would wait.
             streamRead.Close()
 
@@ -1036,22 +1035,22 @@ Public Class Form1
     ''' All three outputs get fallbacks on any error.
     ''' </summary>
     Public Sub getPronounceInfoFromNet(ByVal word As String, ByRef pronounce As String, ByRef sound As String, ByRef meaning As String)
-1:      Dim tempString As String = ""
-2:      Dim httpCS As HttpWebRequest
-3:      Dim httpRP As HttpWebResponse
+        Dim tempString As String = ""
+        Dim httpCS As HttpWebRequest
+        Dim httpRP As HttpWebResponse
         Try
-4:          Dim streamReceive As Stream
-5:          httpCS = WebRequest.Create("http://dict-co.iciba.com/api/dictionary.php?w=" & word)
-6:          Dim streamRead As StreamReader
-7:          httpCS.Method = "GET"
-8:          httpRP = httpCS.GetResponse
-9:          Dim doc As XmlDocument
-10:         streamReceive = httpRP.GetResponseStream
-11:         streamRead = New StreamReader(streamReceive)
-12:         Dim x, y, z As XmlNodeList
-13:         Do While Not streamRead.Peek < 0
-14:             tempString = streamRead.ReadToEnd
-15:         Loop
+            Dim streamReceive As Stream
+            httpCS = WebRequest.Create("http://dict-co.iciba.com/api/dictionary.php?w=" & word)
+            Dim streamRead As StreamReader
+            httpCS.Method = "GET"
+            httpRP = httpCS.GetResponse
+            Dim doc As XmlDocument
+            streamReceive = httpRP.GetResponseStream
+            streamRead = New StreamReader(streamReceive)
+            Dim x, y, z As XmlNodeList
+            Do While Not streamRead.Peek < 0
+                tempString = streamRead.ReadToEnd
+            Loop
             ' Closing releases the connection; Mono keeps it busy until then, and a third lookup would wait.
             streamRead.Close()
 

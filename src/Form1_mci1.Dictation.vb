@@ -287,11 +287,11 @@ Partial Public Class Form1_mci1
     ''' the form closes.
     ''' </summary>
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
-        Dim WM_SYSCOMMAND As Integer = &HF060
-        Dim WM_SYSCLOSE As Integer = &H112
+        Const SC_CLOSE As Integer = &HF060
+        Const WM_SYSCOMMAND As Integer = &H112
 
 
-        If m.Msg = WM_SYSCLOSE AndAlso m.WParam.ToInt32 = WM_SYSCOMMAND Then
+        If m.Msg = WM_SYSCOMMAND AndAlso m.WParam.ToInt32 = SC_CLOSE Then
 
             Me.Close()
             mainWindow.Show()

@@ -191,7 +191,7 @@ Public Class Form2
                     If Not Me.Label3.Text = "0" Then                            '如果拼写错误不为零，把错误单词从spelt.txt移到seen.txt
                         Form1.deleteWordsFromFile(Form1.wrongWorden, Form1.wrongWordcn, "spelt.txt")
                         Form1.putWordsToFile(Form1.wrongWorden, Form1.wrongWordcn, "seen.txt")
-                        MsgBox("恭喜您，您已经完成了练习！" & Chr(10) & wrongWordIndex & "个错误单词存从splet.txt文件中删除。" & Chr(10) & "并保存到 seen.txt 中。")
+                        MsgBox("恭喜您，您已经完成了练习！" & vbLf & wrongWordIndex & "个错误单词存从splet.txt文件中删除。" & vbLf & "并保存到 seen.txt 中。")
                     End If
                     Call initializeForm2()
                     Call Form1.initializeAndReturn()
@@ -217,7 +217,7 @@ Public Class Form2
 
             If degree = 9 Then          '把正确的单词存入spelt文件里 '存单词里的不可见字母要前后一致。02-27
                 Form1.putWordsToFile(Form1.rightWorden, Form1.rightWordcn, speltFile)
-                MsgBox("恭喜您，您已经完成了练习！" & Chr(10) & rightWordIndex & "个正确单词存入myfiles\splet.txt文件。")
+                MsgBox("恭喜您，您已经完成了练习！" & vbLf & rightWordIndex & "个正确单词存入myfiles\splet.txt文件。")
                 Call initializeForm2()
                 Call Form1.initializeAndReturn()
             Else
