@@ -12,7 +12,7 @@ Public Class Form1
     ''' Filled through ReadAFile's ByRef counter. It must be 0 before each load, because ReadAFile
     ''' starts filling at its value.
     ''' </summary>
-    Public i As Integer = 0      'counter of WordCnVocab
+    Public wordCount As Integer = 0 'counter of WordCnVocab
     Public worden() As String    'Array
     Public wordcn() As String
     Public rightWorden() As String
@@ -72,12 +72,12 @@ Public Class Form1
         MyBase.WndProc(m)
     End Sub
 
-    Private thenum As New Random
+    Private buttonRandom As New Random
     ''' <summary>
     ''' 1 to 4 is the button holding the correct meaning; 0 before the first tick.
     ''' </summary>
-    Private anum As Integer = 0    'Holding the anwser
-    Private randomIndex As New Random
+    Private rightButton As Integer = 0 'Holding the answer
+    Private indexRandom As New Random
     Private wordIndex As Integer = -1
     Private thisWorden As String = ""
     Private thisWordcn As String = ""
@@ -87,25 +87,25 @@ Public Class Form1
     ''' <summary>
     ''' The number of words shown so far, and also the slot the next shown word is swapped into.
     ''' </summary>
-    Private j As Integer = 0
+    Private shownCount As Integer = 0
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If online = False Then Label14.Visible = False
         If Timer1.Enabled = False Then
             ' Scoring happens only while Timer1 is stopped, between a tick showing a word and the
             ' next click. A click during the pause before the next word is not counted.
-            If anum = 1 Then
+            If rightButton = 1 Then
                 Button1.BackColor = Color.Green
                 rightWordCounter += 1
                 putRightWordCounter()
-                ' The counter is raised first, so the slot is counter - 1. The arrays hold i + 1
-                ' entries.
+                ' The counter is raised first, so the slot is counter - 1. The arrays hold
+                ' wordCount + 1 entries.
                 rightWorden(rightWordCounter - 1) = thisWorden
                 rightWordcn(rightWordCounter - 1) = thisWordcn
             Else
-                ' On a wrong pick, the button holding the correct meaning (anum) is painted red;
-                ' the clicked button keeps its colour.
-                Select Case anum
+                ' On a wrong pick, the button holding the correct meaning (rightButton) is painted
+                ' red; the clicked button keeps its colour.
+                Select Case rightButton
                     Case 2
                         Button2.BackColor = Color.Red
                     Case 3
@@ -121,8 +121,9 @@ Public Class Form1
         End If
         Timer1.Enabled = True
 
-        ' j equals i once the last word has been shown, so this click ends the session.
-        If j = i Then
+        ' shownCount equals wordCount once the last word has been shown, so this click ends the
+        ' session.
+        If shownCount = wordCount Then
             Timer1.Enabled = False
             Dim dr As MsgBoxResult
             dr = MsgBox("恭喜您，您已经完成了此次练习！" & vbCr &
@@ -140,14 +141,14 @@ Public Class Form1
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         If online = False Then Label14.Visible = False
         If Timer1.Enabled = False Then
-            If anum = 2 Then
+            If rightButton = 2 Then
                 Button2.BackColor = Color.Green
                 rightWordCounter += 1
                 putRightWordCounter()
                 rightWorden(rightWordCounter - 1) = thisWorden
                 rightWordcn(rightWordCounter - 1) = thisWordcn
             Else
-                Select Case anum
+                Select Case rightButton
                     Case 1
                         Button1.BackColor = Color.Red
                     Case 3
@@ -163,7 +164,7 @@ Public Class Form1
         End If
         Timer1.Enabled = True
 
-        If j = i Then
+        If shownCount = wordCount Then
             Timer1.Enabled = False
             Dim dr As MsgBoxResult
             dr = MsgBox("恭喜您，您已经完成了此次练习！" & vbCr &
@@ -180,14 +181,14 @@ Public Class Form1
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If online = False Then Label14.Visible = False
         If Timer1.Enabled = False Then
-            If anum = 3 Then
+            If rightButton = 3 Then
                 Button3.BackColor = Color.Green
                 rightWordCounter += 1
                 putRightWordCounter()
                 rightWorden(rightWordCounter - 1) = thisWorden
                 rightWordcn(rightWordCounter - 1) = thisWordcn
             Else
-                Select Case anum
+                Select Case rightButton
                     Case 1
                         Button1.BackColor = Color.Red
                     Case 2
@@ -204,7 +205,7 @@ Public Class Form1
         Timer1.Enabled = True
 
 
-        If j = i Then
+        If shownCount = wordCount Then
             Timer1.Enabled = False
             Dim dr As MsgBoxResult
             dr = MsgBox("恭喜您，您已经完成了此次练习！" & vbCr &
@@ -221,14 +222,14 @@ Public Class Form1
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         If online = False Then Label14.Visible = False
         If Timer1.Enabled = False Then
-            If anum = 4 Then
+            If rightButton = 4 Then
                 Button4.BackColor = Color.Green
                 rightWordCounter += 1
                 putRightWordCounter()
                 rightWorden(rightWordCounter - 1) = thisWorden
                 rightWordcn(rightWordCounter - 1) = thisWordcn
             Else
-                Select Case anum
+                Select Case rightButton
                     Case 1
                         Button1.BackColor = Color.Red
                     Case 2
@@ -244,7 +245,7 @@ Public Class Form1
         End If
         Timer1.Enabled = True
 
-        If j = i Then
+        If shownCount = wordCount Then
             Timer1.Enabled = False
             Dim dr As MsgBoxResult
             dr = MsgBox("恭喜您，您已经完成了此次练习！" & vbCr &
@@ -329,18 +330,16 @@ Public Class Form1
     ''' </summary>
     Private Sub get4wordsAnd1right(ByRef worden() As String, ByRef wordcn() As String, ByRef theWorden As String, ByRef theWordcn As String,
                                    ByRef word1cn As String, ByRef word2cn As String, ByRef word3cn As String, ByVal j As Integer, ByVal x As Integer)
-        Dim tempOrder As String
-        tempOrder = Dialog2.order
-        If tempOrder = "forward" Then
+        If Dialog2.order = "forward" Then
             wordIndex = j
-        ElseIf tempOrder = "reverse" Then
+        ElseIf Dialog2.order = "reverse" Then
             ' For example, x=10 and j=0 give 9, the last pair.
             wordIndex = (x - 1) - j
-        ElseIf tempOrder = "randomly" Then
+        ElseIf Dialog2.order = "randomly" Then
             ' Random.Next excludes its upper bound, so this picks from j to x-2, and the slot x-1
             ' is reached only when j = x-1. For example, x=10 and j=3 give 3..8.
             If j < (x - 1) Then
-                wordIndex = randomIndex.Next(j, x - 1)
+                wordIndex = indexRandom.Next(j, x - 1)
             Else
                 wordIndex = x - 1
             End If
@@ -362,31 +361,31 @@ Public Class Form1
 
         ' Random.Next(0, x) covers every slot. A collision with the correct meaning falls back to
         ' a fixed offset from wordIndex.
-        word1cn = wordcn(randomIndex.Next(0, x))
+        word1cn = wordcn(indexRandom.Next(0, x))
         If word1cn = theWordcn Then
             ' The Mod base is x-1, which is at least 4 because lists of fewer than 5 pairs are
             ' refused. For example, x=10 and wordIndex=8 give 9 Mod 9 = 0.
             word1cn = wordcn((wordIndex + 1) Mod (x - 1))
         End If
 
-        word2cn = wordcn(randomIndex.Next(0, x))
+        word2cn = wordcn(indexRandom.Next(0, x))
         If word2cn = theWordcn Or word2cn = word1cn Then
             word2cn = wordcn((wordIndex + 2) Mod (x - 1))
         End If
-        word3cn = wordcn(randomIndex.Next(0, x))
+        word3cn = wordcn(indexRandom.Next(0, x))
         If word3cn = theWordcn Or word3cn = word1cn Or word3cn = word2cn Then
             word3cn = wordcn((wordIndex + 3) Mod (x - 1))
         End If
     End Sub
 
     ''' <summary>
-    ''' Moves the word just shown into slot j, so slots 0..j-1 hold shown words and j..i-1 hold
-    ''' unshown ones. It swaps the form fields worden and wordcn, which are what Timer1_Tick passes
-    ''' in. j is ByRef, so the caller's counter advances.
+    ''' Moves the word just shown into slot j, so slots 0..j-1 hold shown words and j..wordCount-1
+    ''' hold unshown ones. It swaps the form fields worden and wordcn, which are what Timer1_Tick
+    ''' passes in. j is ByRef, so the caller's counter advances.
     ''' </summary>
     Public Sub swapTheArray(ByRef wordArray1() As String, ByRef wordArray2() As String, wordIndex As Integer, ByRef j As Integer)
         Dim tempString As String
-        If j < i Then
+        If j < wordCount Then
             tempString = worden(j)           '交换单词的位置，避免重复
             worden(j) = worden(wordIndex)
             worden(wordIndex) = tempString
@@ -399,8 +398,8 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' anum picks the button that gets the correct meaning; the other three get the distractors in
-    ''' order.
+    ''' rightButton picks the button that gets the correct meaning; the other three get the
+    ''' distractors in order.
     ''' </summary>
     Private Sub put4wordsON(theWorden As String, theWordcn As String,
                                    word1cn As String, word2cn As String, word3cn As String)
@@ -409,7 +408,7 @@ Public Class Form1
 
 
 
-        Select Case anum       '需要一个标记表明随机每次分布在哪个button
+        Select Case rightButton '需要一个标记表明随机每次分布在哪个button
             Case 1
                 Button1.Text = theWordcn
                 Button2.Text = word1cn
@@ -443,23 +442,23 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' One word per tick. anum must be set before put4wordsON places the meanings.
+    ''' One word per tick. rightButton must be set before put4wordsON places the meanings.
     ''' get4wordsAnd1right must run before swapTheArray, which uses the wordIndex it sets.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' Random.Next(1, 5) returns 1 to 4, one value per answer button.
-        anum = thenum.Next(1, 5)
+        rightButton = buttonRandom.Next(1, 5)
         resetColor()
         Call ClearBtn() '改变排序的时候，要先清区按钥，否则，原来的文字都在BUTTON上面
-        Call get4wordsAnd1right(worden, wordcn, thisWorden, thisWordcn, word1cn, word2cn, word3cn, j, i)
+        Call get4wordsAnd1right(worden, wordcn, thisWorden, thisWordcn, word1cn, word2cn, word3cn, shownCount, wordCount)
         Call reSizeButtons()
         put4wordsON(thisWorden, thisWordcn, word1cn, word2cn, word3cn)
         '**************调换已出现的数组中的单词的位置******************
-        'i 是单词库的总的长度，j是变量
+        'wordCount 是单词库的总的长度，shownCount是变量
         If Dialog2.order = "randomly" Then
-            swapTheArray(worden, wordcn, wordIndex, j)           '对worden数组进行同步排序
+            swapTheArray(worden, wordcn, wordIndex, shownCount)  '对worden数组进行同步排序
         Else
-            j += 1
+            shownCount += 1
         End If
         ' Stops after one word; an answer click re-enables it, so the next word comes one interval
         ' (1500 ms) later.
@@ -468,14 +467,14 @@ Public Class Form1
 
     ''' <summary>
     ''' The denominator is at least 1 because a counter was just raised. For example, 3 right and 1
-    ''' wrong give "75.00%". Label13 shows i minus the number answered.
+    ''' wrong give "75.00%". Label13 shows wordCount minus the number answered.
     ''' </summary>
     Private Sub putRightWordCounter()
         Label2.Text = CStr(rightWordCounter)
         Label4.Text = FormatPercent((rightWordCounter) / (rightWordCounter +
                                                          wrongWordCounter), 2)
         Label12.Text = CStr(rightWordCounter + wrongWordCounter)
-        Label13.Text = CStr(i - (rightWordCounter + wrongWordCounter))
+        Label13.Text = CStr(wordCount - (rightWordCounter + wrongWordCounter))
 
     End Sub
 
@@ -484,12 +483,12 @@ Public Class Form1
         Label4.Text = FormatPercent((rightWordCounter) / (rightWordCounter +
                                                          wrongWordCounter), 2)
         Label12.Text = CStr(rightWordCounter + wrongWordCounter)
-        Label13.Text = CStr(i - (rightWordCounter + wrongWordCounter))
+        Label13.Text = CStr(wordCount - (rightWordCounter + wrongWordCounter))
     End Sub
     ''' <summary>
     ''' Appends to acceptedFilename each pair from the arrays whose English word, compared
-    ''' case-insensitively, is not already in the file. It stops at the first Nothing entry or at i.
-    ''' The file must exist, because ReadAFile opens it.
+    ''' case-insensitively, is not already in the file. It stops at the first Nothing entry or at
+    ''' wordCount. The file must exist, because ReadAFile opens it.
     ''' </summary>
     Public Sub putWordsToFile(ByVal Array1() As String, ByVal Array2() As String, ByVal acceptedFilename As String)
         Dim rowNumber As Integer = 0
@@ -504,9 +503,9 @@ Public Class Form1
         sw = File.AppendText(acceptedFilename)
         ' Ends a last line that lacks a newline. The extra blank line is skipped by ReadAFile.
         sw.WriteLine()
-        ' Or evaluates both sides, so Array1(i) is read when rowNumber = i. The right and wrong
-        ' arrays are ReDim'd to 0..i so that slot exists.
-        While Not ((Array1(rowNumber) = Nothing) Or rowNumber = i)
+        ' Or evaluates both sides, so Array1(wordCount) is read when rowNumber = wordCount. The right
+        ' and wrong arrays are ReDim'd to 0..wordCount so that slot exists.
+        While Not ((Array1(rowNumber) = Nothing) Or rowNumber = wordCount)
             existed = False
             For existedCounter = 0 To oldCount - 1
                 If oldWordBook(existedCounter).ToUpper = Array1(rowNumber).ToUpper Then
@@ -665,16 +664,16 @@ Public Class Form1
                     slimAFile(presentFile, "myfiles\known.txt")
                 End If
         End Select
-        ReadAFile(filename, worden, wordcn, i)
+        ReadAFile(filename, worden, wordcn, wordCount)
         ' Fewer than 5 pairs cannot fill four distinct choices, and the program ends here.
-        If i <= 4 Then
+        If wordCount <= 4 Then
             MsgBox("单词数小于5个，不能进行练习！" & vbCr & "程序将退出")
             End
         End If
-        Label11.Text = i
-        ' ReDim(i) gives slots 0..i, one more than the word count.
-        ReDim rightWorden(i), rightWordcn(i)
-        ReDim wrongWorden(i), wrongWordcn(i)
+        Label11.Text = wordCount
+        ' ReDim(wordCount) gives slots 0..wordCount, one more than the word count.
+        ReDim rightWorden(wordCount), rightWordcn(wordCount)
+        ReDim wrongWorden(wordCount), wrongWordcn(wordCount)
         ' Modal, so the order is chosen before Timer1 starts; the first word appears one interval
         ' later.
         Dialog2.ShowDialog()
@@ -706,11 +705,12 @@ Public Class Form1
                 End Select
                 ' Here the order dialog comes before reading the list, unlike the meaning quiz.
                 Dialog2.ShowDialog()
-                ReadAFile(presentFile, worden, wordcn, i)
-                ReDim rightWorden(i), rightWordcn(i)
-                ReDim wrongWorden(i), wrongWordcn(i)
+                ReadAFile(presentFile, worden, wordcn, wordCount)
+                ReDim rightWorden(wordCount), rightWordcn(wordCount)
+                ReDim wrongWorden(wordCount), wrongWordcn(wordCount)
                 Dialog1.Show()
-                ' Hidden, not closed, so the loaded arrays and i stay set for the spelling forms.
+                ' Hidden, not closed, so the loaded arrays and wordCount stay set for the spelling
+                ' forms.
                 Me.Hide()
             Else
                 MsgBox("密钥不合法，请与启明英语联系！")
@@ -793,26 +793,26 @@ Public Class Form1
                     MsgBox("试用版不能删除已学的单词")
                 End If
         End Select
-        ReadAFile(aFileName, worden, wordcn, i)
-        If i <= 4 Then
+        ReadAFile(aFileName, worden, wordcn, wordCount)
+        If wordCount <= 4 Then
             MsgBox("单词数小于5个，不能进行练习！" & vbCr & "程序将退出")
             initializeAndReturn()
         Else
-            Label11.Text = i
-            ReDim rightWorden(i), rightWordcn(i)
-            ReDim wrongWorden(i), wrongWordcn(i)
+            Label11.Text = wordCount
+            ReDim rightWorden(wordCount), rightWordcn(wordCount)
+            ReDim wrongWorden(wordCount), wrongWordcn(wordCount)
             Dialog2.ShowDialog()
             Timer1.Enabled = True
         End If
     End Sub
 
     ''' <summary>
-    ''' Clears every session field, including i and j, which ReadAFile and the tick logic count
-    ''' from. It then closes this form, Dialog2 and Form2 and shows mainWindow.
+    ''' Clears every session field, including wordCount and shownCount, which ReadAFile and the
+    ''' tick logic count from. It then closes this form, Dialog2 and Form2 and shows mainWindow.
     ''' </summary>
     Public Sub initializeAndReturn()
         presentFile = Nothing
-        i = 0      'counter of WordCnVocab
+        wordCount = 0 'counter of WordCnVocab
         worden = Nothing
         wordcn = Nothing
         rightWorden = Nothing
@@ -823,14 +823,14 @@ Public Class Form1
         rightWordCounter = 0
         wrongWordCounter = 0
         percentage = 0
-        anum = 0
+        rightButton = 0
         wordIndex = -1
         thisWorden = ""
         thisWordcn = ""
         word1cn = ""
         word2cn = ""
         word3cn = ""
-        j = 0
+        shownCount = 0
         FormResize = False
         Me.Close()
         Dialog2.Close()
@@ -875,9 +875,9 @@ Public Class Form1
         End Select
 
         Dialog2.ShowDialog()
-        ReadAFile(presentFile, worden, wordcn, i)
-        ReDim rightWorden(i), rightWordcn(i)
-        ReDim wrongWorden(i), wrongWordcn(i)
+        ReadAFile(presentFile, worden, wordcn, wordCount)
+        ReDim rightWorden(wordCount), rightWordcn(wordCount)
+        ReDim wrongWorden(wordCount), wrongWordcn(wordCount)
 
         ' The difficulty comes from mainWindow.degree.
         Form2.degree = mainWindow.degree
@@ -923,10 +923,6 @@ Public Class Form1
             MsgBox(ex.Message)
             Return ""
         End Try
-        Dim doc As New XmlDocument
-
-        Dim x As XmlNodeList
-        x = doc.GetElementsByTagName("pron")
         ' Takes the text between the first <pron> and </pron> by plain string search.
         Dim startIndex As Integer = contentString.IndexOf("<pron>") + "<pron>".Length
         Dim pronURL As String = contentString.Substring(startIndex, contentString.IndexOf("</pron>") - startIndex)

@@ -7,7 +7,7 @@ Public Class Form2
     Dim IndexNum As Integer = 0                      '随机产生的一个下表
     Dim theWorden As String = Nothing                '将显示的单词
     Dim theWordcn As String = Nothing                '将显示的中文翻译
-    Dim y() As Integer = Nothing                     'y数组用来储存单词下表，
+    Dim letterPositions() As Integer = Nothing       'letterPositions数组用来储存单词下表，
     Dim rightWordIndex As Integer = 0                '熟悉单词数组的下表，默认为0
     Dim wrongWordIndex As Integer = 0                '生疏单词数组的下表，默认为0
     Dim theWordIsRight As Boolean = True             '判断打的字是否被键盘捕捉到
@@ -17,7 +17,7 @@ Public Class Form2
     Dim percentage As Double = 0                     '在Percentage中储存成功率
 
     Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Label11.Text = Form1.i                    '该程序所需要练习的单词数量
+        Me.Label11.Text = Form1.wordCount            '该程序所需要练习的单词数量
         doExercise()                                '调用doExercise
     End Sub
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
@@ -26,7 +26,7 @@ Public Class Form2
         ' The close box is caught before the base handler runs, so words are saved and the form is
         ' reset on that path too.
         If m.Msg = WM_SYSCOMMAND AndAlso m.WParam.ToInt32 = SC_CLOSE Then
-            Call saveBeforeExist()
+            Call saveBeforeExit()
             Call initializeForm2()
             Call Form1.initializeAndReturn()
         End If
@@ -37,7 +37,7 @@ Public Class Form2
 
         theWordIsRight = True
 
-        getAWord(Form1.worden, Form1.wordcn, theWorden, theWordcn, j, Form1.i)
+        getAWord(Form1.worden, Form1.wordcn, theWorden, theWordcn, j, Form1.wordCount)
 
         Call putTheWordon(theWorden, theWordcn)      'putTheWordon：过程，用来将单词和单词翻译放到页面上
     End Sub
@@ -45,12 +45,11 @@ Public Class Form2
     Private Sub getAWord(ByRef worden() As String, ByRef wordcn() As String, ByRef theworden As String, ByRef thewordcn As String, ByRef j As Integer, ByVal i As Integer)
         If j = i Then                                  '将下=i时，返回mainWindow，
             getOutHere = True                          '并且把单词和翻译键入到splet.txt文件里
-            saveBeforeExist()
+            saveBeforeExit()
             Exit Sub
         End If
 
-        Dim myKey As String = Dialog2.order
-        Select Case myKey
+        Select Case Dialog2.order
             Case "forward"
                 theworden = worden(j)                  '按照前后顺序，取出一个单词
                 thewordcn = wordcn(j)
@@ -86,7 +85,7 @@ Public Class Form2
     ''' </summary>
     Private Sub swapTheArray(ByVal worden() As String, ByVal wordcn() As String, ByVal indexNum As Integer, ByRef j As Integer)
         Dim strTemp As String = Nothing
-        If j < Form1.i Then
+        If j < Form1.wordCount Then
             strTemp = worden(j)                         '如果IndexNum=0，不进行任何操作，让其自然储存单词；
             worden(j) = worden(indexNum)                '如果indexNum不为零，那么将这两个数组对调，
             worden(indexNum) = strTemp                   '以防以后还会随机到这个数
@@ -131,11 +130,11 @@ Public Class Form2
         End If
 
         Dim k As Integer = 0                          '在for循环体，使其作计数器，每循环一次，加1，直到＝lettersAreHiding为止。
-        Dim n As Integer = 0                          '作y数组下表，在函数findOutIndex里。
+        Dim n As Integer = 0                          '作letterPositions数组下表，在函数findOutIndex里。
         Dim x As Integer = 0                          'x是一个单词里的某字母的下表。在hideALetter里有
-        formAnArray(y, aWord.Length)                    '运行formAnArray
+        formAnArray(letterPositions, aWord.Length)      '运行formAnArray
         For k = 1 To lettersAreHiding              'lettersAreHiding，是需要隐藏的单词字母数。
-            findOutIndex(y, x, n)                       '运行findOutIndex
+            findOutIndex(letterPositions, x, n)         '运行findOutIndex
             hideALetter(aWord, x)                      '运行hideALetter，将一个单词的需要隐藏的字母替换成＠。
         Next
         Return aWord                                '返回达到要求的单词
@@ -171,12 +170,12 @@ Public Class Form2
 
     Private Sub hideALetter(ByRef aWord As String, ByVal n As Integer)
         ' Remove then Insert swaps one character for @, so the length stays the same and later
-        ' positions from y still match.
+        ' positions from letterPositions still match.
         aWord = aWord.Remove(n, 1)
         aWord = aWord.Insert(n, "@")
     End Sub
 
-    Private Sub saveBeforeExist()                                  '在返回mainWindow前，存储单词
+    Private Sub saveBeforeExit()                                   '在返回mainWindow前，存储单词
         Try
             ' The last 8 characters name the file type; "pelt.txt" matches spelt.txt. A path
             ' shorter than 8 characters throws and is shown by the Catch.
@@ -248,8 +247,8 @@ Public Class Form2
     Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
         If TextBox1.Text.Length = theWorden.Length Then
             If theWordIsRight = True Then                          '如果键入正确，判断textBox1里的字母长度是否等于单词长度
-                ' Form1.rightWorden and Form1.wrongWorden need room for Form1.i entries, since
-                ' each word lands in exactly one of them.
+                ' Form1.rightWorden and Form1.wrongWorden need room for Form1.wordCount entries,
+                ' since each word lands in exactly one of them.
                 Form1.rightWorden(rightWordIndex) = theWorden      '如果键入正确，则把单词输入到rightWorden里，
                 Form1.rightWordcn(rightWordIndex) = theWordcn
                 rightWordIndex = rightWordIndex + 1
@@ -269,7 +268,7 @@ Public Class Form2
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click   '返回mainWindow窗口的按钮事件
 
-        Call saveBeforeExist()
+        Call saveBeforeExit()
         Call initializeForm2()
         Call Form1.initializeAndReturn()
     End Sub
@@ -281,7 +280,7 @@ Public Class Form2
         Label4.Text = FormatPercent(rightWordCounter / (rightWordCounter + wrongWordCounter), 2)
         Label12.Text = rightWordCounter + wrongWordCounter
         ' Words still to practise: the total minus right plus wrong.
-        Label13.Text = Form1.i - (rightWordCounter + wrongWordCounter)
+        Label13.Text = Form1.wordCount - (rightWordCounter + wrongWordCounter)
 
     End Sub
 
@@ -289,7 +288,7 @@ Public Class Form2
         Label3.Text = wrongWordCounter
         Label4.Text = FormatPercent(rightWordCounter / (rightWordCounter + wrongWordCounter), 2)
         Label12.Text = rightWordCounter + wrongWordCounter
-        Label13.Text = Form1.i - (rightWordCounter + wrongWordCounter)
+        Label13.Text = Form1.wordCount - (rightWordCounter + wrongWordCounter)
 
     End Sub
 
@@ -301,7 +300,7 @@ Public Class Form2
         IndexNum = 0
         theWorden = Nothing
         theWordcn = Nothing
-        y = Nothing
+        letterPositions = Nothing
         rightWordIndex = 0
         wrongWordIndex = 0
         theWordIsRight = True

@@ -51,8 +51,8 @@ Public Class LicenceTests
                    Dim folder As String = Ui.NewLibrary("w.txt", "apple" & vbLf & "苹果" & vbLf & "mountain" & vbLf & "山" & vbLf)
                    Dim f1 As SyraTo.Form1 = Forms.Form1
                    Forms.Dialog2.order = "forward"
-                   f1.ReadAFile(Path.Combine(folder, "w.txt"), f1.worden, f1.wordcn, f1.i)
-                   ReDim f1.rightWorden(f1.i), f1.rightWordcn(f1.i), f1.wrongWorden(f1.i), f1.wrongWordcn(f1.i)
+                   f1.ReadAFile(Path.Combine(folder, "w.txt"), f1.worden, f1.wordcn, f1.wordCount)
+                   ReDim f1.rightWorden(f1.wordCount), f1.rightWordcn(f1.wordCount), f1.wrongWorden(f1.wordCount), f1.wrongWordcn(f1.wordCount)
                    Forms.Dialog1.Show()
                    Forms.Dialog1.NumericUpDown1.Value = 3
                    Forms.Dialog1.OK_Button.PerformClick()

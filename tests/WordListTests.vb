@@ -242,7 +242,7 @@ Public Class WordListTests
                    Dim folder As String = Ui.NewLibrary("book.txt", "Apple" & vbLf & "苹果" & vbLf & "cat" & vbLf & "猫")
                    Directory.SetCurrentDirectory(folder)
                    Dim file As String = Path.Combine(folder, "book.txt")
-                   Forms.Form1.i = 3
+                   Forms.Form1.wordCount = 3
                    ' The repeat check ignores case; it stops at the first empty slot.
                    Forms.Form1.putWordsToFile({"APPLE", "dog", Nothing}, {"苹果", "狗", Nothing}, file)
                    Assert.Equal({"Apple", "苹果", "cat", "猫", "dog", "狗"}, IO.File.ReadAllLines(file).Where(Function(l) l <> "").ToArray())
