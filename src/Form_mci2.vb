@@ -8,12 +8,12 @@ Public Class Form_mci2
         Dim timeEnd As Double
     End Structure
     Public lrcArray() As wordAndTime
-    Private lrcLenth As Integer = 0
-    Public mp3Lenth As Double
+    Private lrcLength As Integer = 0
+    Public mp3Length As Double
     Dim begintime As Double = 0
     Dim lrcFilename As String = System.IO.Directory.GetCurrentDirectory & "\dict.lrc"
     Public mp3Filename As String = System.IO.Directory.GetCurrentDirectory & "\dict.wma"
-    Private Sub readLrcFile(ByVal lrcFilename As String, ByRef lrcArrary() As wordAndTime)
+    Private Sub readLrcFile(ByVal lrcFilename As String, ByRef lrcArray() As wordAndTime)
         Dim sr As System.IO.StreamReader = System.IO.File.OpenText(lrcFilename)
         Dim i As Integer = 0
         Dim s As String = ""
@@ -40,10 +40,10 @@ Public Class Form_mci2
             End If
         Loop
         ' The last word has no following line, so it ends 0.1 s before the media length.
-        If i > 0 Then lrcArray(i - 1).timeEnd = mp3Lenth - 0.1
+        If i > 0 Then lrcArray(i - 1).timeEnd = mp3Length - 0.1
         sr.Close()
     End Sub
-    Private Sub countLrc(ByVal lrcfilename As String, ByRef arrary() As wordAndTime)
+    Private Sub countLrc(ByVal lrcfilename As String, ByRef lrcArray() As wordAndTime)
         Dim sr As System.IO.StreamReader = System.IO.File.OpenText(lrcfilename)
         Dim i As Integer = 0
         Dim s As String = ""
@@ -58,9 +58,9 @@ Public Class Form_mci2
             End If
         End While
         sr.Close()
-        lrcLenth = i
+        lrcLength = i
         ' This resizes lrcArray itself, so it must run before readLrcFile fills it.
-        ReDim arrary(lrcLenth - 1)
+        ReDim lrcArray(lrcLength - 1)
     End Sub
     Public Sub pronounce(ByVal word As String)
         Dim exist As Boolean = False
@@ -72,7 +72,7 @@ Public Class Form_mci2
     End Sub
     Private Sub findTheWord(ByVal word As String, ByRef exist As Boolean, ByRef begintime As Double)
         Dim i As Integer = 0
-        For i = 0 To lrcLenth - 1
+        For i = 0 To lrcLength - 1
             ' With duplicate words, the first entry wins.
             If lrcArray(i).word = word Then
                 ' Timer1 pauses playback after the word's span, e.g. 83.45 to 84.10 s gives 650
@@ -99,9 +99,9 @@ Public Class Form_mci2
     End Sub
 
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
-        mp3Lenth = AxWindowsMediaPlayer1.currentMedia.duration
+        mp3Length = AxWindowsMediaPlayer1.currentMedia.duration
         ' The duration stays 0 until the media has loaded, so this timer keeps polling until then.
-        If mp3Lenth = 0 Then
+        If mp3Length = 0 Then
         Else
             countLrc(lrcFilename, lrcArray)
             readLrcFile(lrcFilename, lrcArray)
@@ -113,7 +113,7 @@ Public Class Form_mci2
     Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
         ' Seeking waits until the player is paused or stopped.
         If (AxWindowsMediaPlayer1.playState = WMPLib.WMPPlayState.wmppsPaused Or AxWindowsMediaPlayer1.playState = WMPLib.WMPPlayState.wmppsStopped) Then
-            AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = CDbl(begintime)
+            AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = begintime
             AxWindowsMediaPlayer1.Ctlcontrols.play()
             Me.Timer1.Enabled = True
             Timer3.Enabled = False
