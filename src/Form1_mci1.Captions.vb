@@ -96,11 +96,9 @@ Partial Public Class Form1_mci1
             ' The duplicate check and the added entry both use the trimmed text, and a match must
             ' be exact.
             temp = RichTextBox1.SelectedText.Trim
-            Dim foundInListbox1 As Boolean = False
             If ListBox1.Items.Count > 0 Then
                 For i As Integer = 0 To ListBox1.Items.Count - 1
                     If ListBox1.Items(i) = temp Then
-                        foundInListbox1 = True
                         ' When the word is already listed, the sub leaves and the list stays
                         ' unchanged.
                         Exit Sub
@@ -136,7 +134,7 @@ Partial Public Class Form1_mci1
         '媒体文件
         Try
             If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
-            AxWindowsMediaPlayer1.URL() = OpenFileDialog1.FileName()
+            AxWindowsMediaPlayer1.URL = OpenFileDialog1.FileName
             字幕文件ToolStripMenuItem.Enabled = True
             字幕文件二SToolStripMenuItem.Enabled = True
         Catch ex As Exception
@@ -149,7 +147,7 @@ Partial Public Class Form1_mci1
         '字幕文件
         If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         Try
-            srtFilename = OpenFileDialog1.FileName()
+            srtFilename = OpenFileDialog1.FileName
             Dim temp As String
             ' The extension is the three characters after the last dot, in any case. Fewer than
             ' three characters makes Substring throw, which the Catch reports.
@@ -172,9 +170,9 @@ Partial Public Class Form1_mci1
             showLyric1Button.Visible = False
             hideLyric1Button.Visible = True
             ' Sentence numbers run from 1 to Length - 1, so index 0 is left out of the count.
-            Label3.Text = "共" & CInt(srtArray.Length - 1) & "句"
+            Label3.Text = "共" & srtArray.Length - 1 & "句"
             Label19.Text = Label3.Text
-            Label7.Text = "共" & CInt(srtArray.Length - 1) & "句"
+            Label7.Text = "共" & srtArray.Length - 1 & "句"
             Label14.Text = Label3.Text
             Timer1.Enabled = True
         Catch ex As Exception
@@ -207,7 +205,7 @@ Partial Public Class Form1_mci1
 
         If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         Try
-            srt2Filename = OpenFileDialog1.FileName()
+            srt2Filename = OpenFileDialog1.FileName
 
             ' The second subtitle is always read as srt, whatever its extension. Whether it
             ' matches decides if RichTextBox2 is shown.
@@ -444,7 +442,7 @@ Partial Public Class Form1_mci1
             OpenFileDialog1.Title = "打开以前保存的XML格式的学习记录"
             OpenFileDialog1.Filter = "XML文件(*.xml)|*.xml"
             If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
-            originalFile = OpenFileDialog1.FileName()
+            originalFile = OpenFileDialog1.FileName
             ' An empty name also leaves originalFile empty, so the next full save asks for a file
             ' name.
             If originalFile = "" Then Exit Sub
@@ -496,11 +494,11 @@ Partial Public Class Form1_mci1
                 showLyric1Button.Visible = False
                 hideLyric1Button.Visible = True
             End If
-            okla = True
+            secondSubtitleMatched = True
 
-            Label3.Text = "共" & CInt(srtArray.Length - 1) & "句"
+            Label3.Text = "共" & srtArray.Length - 1 & "句"
             Label19.Text = Label3.Text
-            Label7.Text = "共" & CInt(srtArray.Length - 1) & "句"
+            Label7.Text = "共" & srtArray.Length - 1 & "句"
             Label14.Text = Label7.Text
             ' Timer3 turns Timer1 on one interval later and then turns itself off.
             Timer3.Enabled = True
@@ -524,7 +522,7 @@ Partial Public Class Form1_mci1
                 SaveFileDialog1.Filter = "TXT文件(*.txt)|*.txt"
                 SaveFileDialog1.DefaultExt = "txt"
                 If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
-                Dim filename As String = SaveFileDialog1.FileName()
+                Dim filename As String = SaveFileDialog1.FileName
 
                 If filename = "" Then Exit Sub
                 Dim i As Integer = 0

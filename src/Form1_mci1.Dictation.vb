@@ -8,10 +8,10 @@ Partial Public Class Form1_mci1
     Dim srtFilename As String
     Dim srt2Filename As String
     Dim lrcFilename As String
-    Dim anum As Integer
+    Dim rightButton As Integer
     Dim randomIndex As Integer
-    Dim thenum As New Random
-    Dim okla As Boolean
+    Dim randomNumbers As New Random
+    Dim secondSubtitleMatched As Boolean
     Dim originalFile As String
     Dim doc As New XmlDocument
     Dim thisOne As String
@@ -122,7 +122,7 @@ Partial Public Class Form1_mci1
                 showLyric1Button.Visible = False
                 hideLyric1Button.Visible = True
             End If
-            okla = True
+            secondSubtitleMatched = True
             ' Sentence 0 is not counted. The drill handlers accept sentence numbers 1 to Length -
             ' 1 only.
             Label3.Text = "共" & srtArray.Length - 1 & "句"
@@ -210,53 +210,51 @@ Partial Public Class Form1_mci1
                 SaveFileDialog1.Filter = "TXT文件(*.txt)|*.txt"
                 SaveFileDialog1.DefaultExt = "txt"
                 If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
-                Dim fileName1 As String = SaveFileDialog1.FileName
-                If fileName1 Is Nothing OrElse fileName1 = "" Then Exit Sub
+                Dim wordsFile As String = SaveFileDialog1.FileName
+                If wordsFile Is Nothing OrElse wordsFile = "" Then Exit Sub
 
                 Dim cur As Integer = 0
                 ' This overwrites the chosen file (append is False) and writes UTF-8.
-                Dim w333 As New StreamWriter(fileName1, False, System.Text.Encoding.UTF8)
+                Dim writer As New StreamWriter(wordsFile, False, System.Text.Encoding.UTF8)
                 For cur = 0 To ListBox1.Items.Count - 1
-                    w333.WriteLine(ListBox1.Items(cur).ToString)
+                    writer.WriteLine(ListBox1.Items(cur).ToString)
                 Next
-                w333.Close()
-
-                Dim wordsFileName As String = fileName1
+                writer.Close()
 
                 Dim dictionaryFile As String
                 dictionaryFile = System.Windows.Forms.Application.StartupPath & "\dictionary.txt"
                 ' "C:\x\words.txt" becomes "C:\x\CiKu_words.txt", and Left_ the same way. With no
                 ' directory separator, LastIndexOf gives -1, so the prefix goes at the start.
-                Dim outputFileName As String = fileName1.Insert(fileName1.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1, "CiKu_")
+                Dim outputFileName As String = wordsFile.Insert(wordsFile.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1, "CiKu_")
 
-                Dim outputLeftFileName As String = fileName1.Insert(fileName1.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1, "Left_")
+                Dim outputLeftFileName As String = wordsFile.Insert(wordsFile.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1, "Left_")
 
-                Dim tmpAll() As String = Nothing
-                countLines(dictionaryFile, tmpAll)
+                Dim lines() As String = Nothing
+                countLines(dictionaryFile, lines)
                 ' Two dictionary lines make one entry. Example: 10 lines give entries 0 to 4. With
                 ' an odd count, the Double-to-Integer bound rounds half to even.
-                Dim dict1(tmpAll.Length / 2 - 1) As word
+                Dim dictionary(lines.Length / 2 - 1) As word
 
-                ' tmpAll is reused, so from here on it holds the word file's lines, and the arrays
+                ' lines is reused, so from here on it holds the word file's lines, and the arrays
                 ' below are sized from that count.
-                countLines(wordsFileName, tmpAll)
+                countLines(wordsFile, lines)
 
-                Dim tmpAll2(tmpAll.Length - 1) As word
-                Dim leftWords(tmpAll.Length - 1) As String
-                readWordsFile(wordsFileName, tmpAll)
-                readDictionaryFile(dictionaryFile, dict1)
-                translateWords(tmpAll, dict1, tmpAll2, leftWords)
-                writeWords2file(tmpAll2, outputFileName)
+                Dim translatedWords(lines.Length - 1) As word
+                Dim leftWords(lines.Length - 1) As String
+                readWordsFile(wordsFile, lines)
+                readDictionaryFile(dictionaryFile, dictionary)
+                translateWords(lines, dictionary, translatedWords, leftWords)
+                writeWords2file(translatedWords, outputFileName)
                 writeLeftWords2file(leftWords, outputLeftFileName)
 
 
-                MsgBox("已保存并完成转换！" & vbCr & "生词保存到：" & fileName1 & vbCr & _
+                MsgBox("已保存并完成转换！" & vbCr & "生词保存到：" & wordsFile & vbCr & _
                 "转换后的词库文件名是：" & outputFileName.Substring(outputFileName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1) & vbCr & _
                 "由于没找到词义而未转换的词保存在：" & outputLeftFileName.Substring(outputLeftFileName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1))
 
                 If IO.Directory.Exists("c:\mentor_ciku") = True Then
-                    Dim jj = MsgBox("是否复制一个词库副本到词库文件夹？", MsgBoxStyle.YesNo, "添加词库")
-                    If jj = MsgBoxResult.Yes Then
+                    Dim yesOrNo = MsgBox("是否复制一个词库副本到词库文件夹？", MsgBoxStyle.YesNo, "添加词库")
+                    If yesOrNo = MsgBoxResult.Yes Then
                         ' File.Copy does not overwrite, so an existing copy with the same name
                         ' throws. The Catch below then shows that message.
                         File.Copy(outputFileName, "c:\mentor_ciku\" & outputFileName.Substring(outputFileName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1))
@@ -342,24 +340,24 @@ Partial Public Class Form1_mci1
     End Sub
     ''' <summary>
     ''' Keeps only those lines of the word list file that also occur among the subtitle words. A
-    ''' line that repeats in the file is added again each time, and c3 counts every addition.
+    ''' line that repeats in the file is added again each time, and matches counts every addition.
     ''' </summary>
     Private Sub loadFileToWordslist(ByVal fileName As String, ByVal srtArray() As Form_mci2.wordAndTime)
-        Dim c1(), w1() As String
-        Dim i1, c3 As Integer
-        w1 = System.IO.File.ReadAllLines(fileName)
-        c3 = 0
-        ' c1 starts with one empty entry. Distinct trimmed tokens of two or more characters from
-        ' all sentences are added after it.
-        c1 = New String() {""}
-        For Each c2 As Form_mci2.wordAndTime In srtArray
-            If c2.word Is Nothing = False Then
-                For Each w2 In c2.word.Split(" , . : ? ! - ' """.ToCharArray)
-                    If w2.Trim.Length >= 2 Then
+        Dim filmWords(), fileLines() As String
+        Dim k, matches As Integer
+        fileLines = System.IO.File.ReadAllLines(fileName)
+        matches = 0
+        ' filmWords starts with one empty entry. Distinct trimmed tokens of two or more characters
+        ' from all sentences are added after it.
+        filmWords = New String() {""}
+        For Each script As Form_mci2.wordAndTime In srtArray
+            If script.word Is Nothing = False Then
+                For Each token In script.word.Split(" , . : ? ! - ' """.ToCharArray)
+                    If token.Trim.Length >= 2 Then
                         Dim found As Boolean = False
-                        For i1 = 0 To c1.Length - 1
-                            If c1(i1) Is Nothing = False Then
-                                If w2.Trim.ToLower = c1(i1).Trim Then
+                        For k = 0 To filmWords.Length - 1
+                            If filmWords(k) Is Nothing = False Then
+                                If token.Trim.ToLower = filmWords(k).Trim Then
                                     found = True
                                     Exit For
                                 End If
@@ -368,26 +366,26 @@ Partial Public Class Form1_mci1
                         If found = False Then
                             ' The array grows by one for each new distinct token. The linear
                             ' search above makes this quadratic in the number of distinct words.
-                            ReDim Preserve c1(c1.Length)
-                            c1(c1.Length - 1) = w2.Trim.ToLower
+                            ReDim Preserve filmWords(filmWords.Length)
+                            filmWords(filmWords.Length - 1) = token.Trim.ToLower
                         End If
                     End If
                 Next
             End If
         Next
         ListBox1.Items.Clear()
-        For Each w3 In w1
-            For Each w4 In c1
+        For Each fileLine In fileLines
+            For Each filmWord In filmWords
                 ' The file line is lower-cased and trimmed only for comparison, against the
-                ' lower-cased c1 entries. The untrimmed original line is what gets listed; a blank
-                ' line does not match the empty first entry.
-                If w4 = w3.Trim.ToLower AndAlso w4 <> "" Then
-                    ListBox1.Items.Add(w3)
-                    c3 = c3 + 1
+                ' lower-cased filmWords entries. The untrimmed original line is what gets listed; a
+                ' blank line does not match the empty first entry.
+                If filmWord = fileLine.Trim.ToLower AndAlso filmWord <> "" Then
+                    ListBox1.Items.Add(fileLine)
+                    matches = matches + 1
                 End If
             Next
         Next
-        MsgBox("单词表文件中有 " & c3 & " 个单词在本电影中出现" & vbCr & "已经添加到生词表中")
+        MsgBox("单词表文件中有 " & matches & " 个单词在本电影中出现" & vbCr & "已经添加到生词表中")
     End Sub
 
     ''' <summary>
@@ -405,7 +403,7 @@ Partial Public Class Form1_mci1
         ' 9, none = 0 (full sentence). The same table is repeated in Button27, Button28 and
         ' Button26 and must be kept in step.
         Dim level As Integer = -1
-        Dim phase As String
+        Dim sentence As String
         If RadioButton3.Checked = True Then
             level = 2
         ElseIf RadioButton4.Checked = True Then
@@ -431,8 +429,8 @@ Partial Public Class Form1_mci1
         ' Nothing happens without a subtitle or a sentence number in TextBox3.
         If srtArray IsNot Nothing AndAlso IsNumeric(TextBox3.Text) AndAlso CInt(TextBox3.Text) >= 1 AndAlso CInt(TextBox3.Text) <= srtArray.Length - 1 Then
             playTheSentence(srtArray, CInt(TextBox3.Text))
-            phase = srtArray(CInt(TextBox3.Text)).word
-            RichTextBox3.Text = displayTheCoveredSentence(phase, level)
+            sentence = srtArray(CInt(TextBox3.Text)).word
+            RichTextBox3.Text = displayTheCoveredSentence(sentence, level)
             ' Starting a sentence clears the answer box. Button27 replays without clearing it.
             RichTextBox4.Clear()
             RichTextBox4.Focus()
@@ -481,17 +479,17 @@ Partial Public Class Form1_mci1
                 For i = 0 To toShow
                     ' One generator for all picks: new ones made in a fast loop share a time seed.
                     Static randomGen As New Random()
-                    Dim employeeName As String = Nothing
+                    Dim hiddenWord As String = Nothing
                     Dim displayRandom As Integer = -1
                     displayRandom = randomGen.Next(i, numbers.Length)
-                    employeeName = wordsExceptLittleOnes(numbers(displayRandom))
-                    Dim employeeAsterisk As String = Nothing
-                    For j = 1 To employeeName.Length
-                        employeeAsterisk = employeeAsterisk & "*"
+                    hiddenWord = wordsExceptLittleOnes(numbers(displayRandom))
+                    Dim stars As String = Nothing
+                    For j = 1 To hiddenWord.Length
+                        stars = stars & "*"
                     Next
                     ' Replace swaps every occurrence of the text, including inside longer words.
                     ' Hiding "in" also stars the "in" in "going".
-                    sentenceResult = sentenceResult.Replace(employeeName, employeeAsterisk)
+                    sentenceResult = sentenceResult.Replace(hiddenWord, stars)
 
                     Dim tmp As Integer = -1
                     tmp = numbers(i)
@@ -525,7 +523,7 @@ Partial Public Class Form1_mci1
     Private Sub Button27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button27.Click
 
         Dim level As Integer = -1
-        Dim phase As String
+        Dim sentence As String
         If RadioButton3.Checked = True Then
             level = 2
         ElseIf RadioButton4.Checked = True Then
@@ -549,15 +547,15 @@ Partial Public Class Form1_mci1
         End If
         If srtArray IsNot Nothing AndAlso IsNumeric(TextBox3.Text) AndAlso CInt(TextBox3.Text) >= 1 AndAlso CInt(TextBox3.Text) <= srtArray.Length - 1 Then
             playTheSentence(srtArray, CInt(TextBox3.Text))
-            phase = srtArray(CInt(TextBox3.Text)).word
-            RichTextBox3.Text = displayTheCoveredSentence(phase, level)
+            sentence = srtArray(CInt(TextBox3.Text)).word
+            RichTextBox3.Text = displayTheCoveredSentence(sentence, level)
             RichTextBox4.Focus()
         End If
     End Sub
 
     Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button28.Click
         Dim level As Integer = -1
-        Dim phase As String
+        Dim sentence As String
         If RadioButton3.Checked = True Then
             level = 2
         ElseIf RadioButton4.Checked = True Then
@@ -584,8 +582,8 @@ Partial Public Class Form1_mci1
         If srtArray IsNot Nothing AndAlso IsNumeric(TextBox3.Text) AndAlso CInt(TextBox3.Text) >= 2 AndAlso CInt(TextBox3.Text) <= srtArray.Length - 1 Then
             TextBox3.Text = CInt(TextBox3.Text) - 1
             playTheSentence(srtArray, CInt(TextBox3.Text))
-            phase = srtArray(CInt(TextBox3.Text)).word
-            RichTextBox3.Text = displayTheCoveredSentence(phase, level)
+            sentence = srtArray(CInt(TextBox3.Text)).word
+            RichTextBox3.Text = displayTheCoveredSentence(sentence, level)
             RichTextBox4.Focus()
         End If
 
@@ -593,7 +591,7 @@ Partial Public Class Form1_mci1
 
     Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
         Dim level As Integer = -1
-        Dim phase As String
+        Dim sentence As String
         If RadioButton3.Checked = True Then
             level = 2
         ElseIf RadioButton4.Checked = True Then
@@ -621,8 +619,8 @@ Partial Public Class Form1_mci1
         If srtArray IsNot Nothing AndAlso IsNumeric(TextBox3.Text) AndAlso CInt(TextBox3.Text) >= 1 AndAlso CInt(TextBox3.Text) <= srtArray.Length - 2 Then
             TextBox3.Text = CInt(TextBox3.Text) + 1
             playTheSentence(srtArray, CInt(TextBox3.Text))
-            phase = srtArray(CInt(TextBox3.Text)).word
-            RichTextBox3.Text = displayTheCoveredSentence(phase, level)
+            sentence = srtArray(CInt(TextBox3.Text)).word
+            RichTextBox3.Text = displayTheCoveredSentence(sentence, level)
             RichTextBox4.Focus()
         End If
 

@@ -50,10 +50,10 @@ Partial Public Class Form1_mci1
 
                 ' The menu is rebuilt from scratch so it lists exactly the sentences marked now.
                 ContextMenuStrip2.Items.Clear()
-                Dim entery As Integer = 0
-                For entery = 0 To srtArray.Length - 1
-                    If srtArray(entery).marked Then
-                        ContextMenuStrip2.Items.Add("第" & srtArray(entery).wordIndex & "句")
+                Dim entry As Integer = 0
+                For entry = 0 To srtArray.Length - 1
+                    If srtArray(entry).marked Then
+                        ContextMenuStrip2.Items.Add("第" & srtArray(entry).wordIndex & "句")
                     End If
                 Next
 
@@ -109,10 +109,10 @@ Partial Public Class Form1_mci1
                 End If
 
                 ContextMenuStrip2.Items.Clear()
-                Dim entery As Integer = 0
-                For entery = 0 To srtArray.Length - 1
-                    If srtArray(entery).marked Then
-                        ContextMenuStrip2.Items.Add("第" & srtArray(entery).wordIndex & "句")
+                Dim entry As Integer = 0
+                For entry = 0 To srtArray.Length - 1
+                    If srtArray(entry).marked Then
+                        ContextMenuStrip2.Items.Add("第" & srtArray(entry).wordIndex & "句")
                     End If
                 Next
 

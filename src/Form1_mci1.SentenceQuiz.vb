@@ -176,19 +176,19 @@ Partial Public Class Form1_mci1
             thisOne = srtArray(TextBox1.Text).word
             ' Next(1, Length) returns 1 to Length - 1, so entry 0 is never drawn as a wrong
             ' choice; with 101 entries the range is 1 to 100.
-            randomIndex = thenum.Next(1, srtArray.Length)
+            randomIndex = randomNumbers.Next(1, srtArray.Length)
             sentence1 = srtArray(randomIndex).word
             If sentence1 = thisOne Then
                 ' On a clash the index moves forward and wraps with Mod (Length - 1); with 101
                 ' entries, index 100 plus 1 gives 101 Mod 100 = 1.
                 sentence1 = srtArray((randomIndex + 1) Mod (srtArray.Length - 1)).word
             End If
-            randomIndex = thenum.Next(1, srtArray.Length)
+            randomIndex = randomNumbers.Next(1, srtArray.Length)
             sentence2 = srtArray(randomIndex).word
             If sentence2 = thisOne Or sentence2 = sentence1 Then
                 sentence2 = srtArray((randomIndex + 2) Mod (srtArray.Length - 1)).word
             End If
-            randomIndex = thenum.Next(1, srtArray.Length)
+            randomIndex = randomNumbers.Next(1, srtArray.Length)
             sentence3 = srtArray(randomIndex).word
             If sentence3 = thisOne Or sentence3 = sentence1 Or sentence3 = sentence2 Then
                 sentence3 = srtArray((randomIndex + 3) Mod (srtArray.Length - 1)).word
@@ -199,17 +199,17 @@ Partial Public Class Form1_mci1
 
 
             thisOne = srtArray(TextBox1.Text).word2
-            randomIndex = thenum.Next(1, srtArray.Length)
+            randomIndex = randomNumbers.Next(1, srtArray.Length)
             sentence1 = srtArray(randomIndex).word2
             If sentence1 = thisOne Then
                 sentence1 = srtArray((randomIndex + 1) Mod (srtArray.Length - 1)).word2
             End If
-            randomIndex = thenum.Next(1, srtArray.Length)
+            randomIndex = randomNumbers.Next(1, srtArray.Length)
             sentence2 = srtArray(randomIndex).word2
             If sentence2 = thisOne Or sentence2 = sentence1 Then
                 sentence2 = srtArray((randomIndex + 2) Mod (srtArray.Length - 1)).word2
             End If
-            randomIndex = thenum.Next(1, srtArray.Length)
+            randomIndex = randomNumbers.Next(1, srtArray.Length)
             sentence3 = srtArray(randomIndex).word2
             If sentence3 = thisOne Or sentence3 = sentence1 Or sentence3 = sentence2 Then
                 sentence3 = srtArray((randomIndex + 3) Mod (srtArray.Length - 1)).word2
@@ -222,10 +222,10 @@ Partial Public Class Form1_mci1
         ' Colours from the last answer are reset before the new choices are placed.
         ClearBtn()
 
-        ' Next(1, 5) gives 1 to 4, and anum records which button holds the right answer: 1 is
-        ' Button13, 2 Button10, 3 Button11, 4 Button12. The click handlers compare against it.
-        anum = thenum.Next(1, 5)
-        Select Case anum
+        ' Next(1, 5) gives 1 to 4, and rightButton records which button holds the right answer: 1
+        ' is Button13, 2 Button10, 3 Button11, 4 Button12. The click handlers compare against it.
+        rightButton = randomNumbers.Next(1, 5)
+        Select Case rightButton
             Case 1
                 Button13.Text = thisOne
                 Button10.Text = sentence1
@@ -271,7 +271,7 @@ Partial Public Class Form1_mci1
     ''' button that holds the right answer red and may mark the line.
     ''' </summary>
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
-        If anum = 1 Then
+        If rightButton = 1 Then
 
             Button13.BackColor = Color.Green
 
@@ -293,7 +293,7 @@ Partial Public Class Form1_mci1
 
         Else
 
-            Select Case anum
+            Select Case rightButton
                 Case 2
                     Button10.BackColor = Color.Red
                 Case 3
@@ -319,7 +319,7 @@ Partial Public Class Form1_mci1
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
 
-        If anum = 2 Then
+        If rightButton = 2 Then
 
             Button10.BackColor = Color.Green
 
@@ -339,7 +339,7 @@ Partial Public Class Form1_mci1
 
         Else
 
-            Select Case anum
+            Select Case rightButton
                 Case 1
                     Button13.BackColor = Color.Red
                 Case 3
@@ -363,7 +363,7 @@ Partial Public Class Form1_mci1
     End Sub
 
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
-        If anum = 3 Then
+        If rightButton = 3 Then
 
             Button11.BackColor = Color.Green
 
@@ -382,7 +382,7 @@ Partial Public Class Form1_mci1
 
         Else
 
-            Select Case anum
+            Select Case rightButton
                 Case 1
                     Button13.BackColor = Color.Red
                 Case 2
@@ -406,7 +406,7 @@ Partial Public Class Form1_mci1
     End Sub
 
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
-        If anum = 4 Then
+        If rightButton = 4 Then
 
             Button12.BackColor = Color.Green
 
@@ -425,7 +425,7 @@ Partial Public Class Form1_mci1
 
         Else
 
-            Select Case anum
+            Select Case rightButton
                 Case 1
                     Button13.BackColor = Color.Red
                 Case 2
@@ -523,7 +523,7 @@ Partial Public Class Form1_mci1
             End If
 
 
-            okla = True
+            secondSubtitleMatched = True
             ' The count leaves out entry 0, matching the 1-based line numbers used for stepping.
             Label3.Text = "共" & srtArray.Length - 1 & "句"
             Label19.Text = Label3.Text

@@ -69,7 +69,7 @@ Partial Public Class Form1_mci1
     ''' <summary>
     ''' read one lrc file and convert it into an array of lines with their begin and end times
     ''' </summary>
-    Private Sub readLrcFile(ByVal lrcFilename As String, ByRef srtArrary() As Form_mci2.wordAndTime)
+    Private Sub readLrcFile(ByVal lrcFilename As String, ByRef srtArray() As Form_mci2.wordAndTime)
         Dim srtContent As String
         Dim theRow As Integer
 
@@ -122,19 +122,19 @@ Partial Public Class Form1_mci1
     ''' <param name="lrcfilename">the original file</param>
     ''' <param name="srtArray">output of the array with minimum size</param>
     Private Sub countLrc(ByVal lrcfilename As String, ByRef srtArray() As Form_mci2.wordAndTime)
-        Dim version1reader As StreamReader
+        Dim reader As StreamReader
 
         Dim srtContent As String
         Dim theRow As Integer
 
-        version1reader = File.OpenText(lrcfilename)
+        reader = File.OpenText(lrcfilename)
 
         theRow = 0
 
         srtContent = ""
 
-        While version1reader.Peek <> -1
-            srtContent = version1reader.ReadLine
+        While reader.Peek <> -1
+            srtContent = reader.ReadLine
 
             If srtContent.Length > 10 Then
                 If srtContent.Substring(0, 1) = "[" And srtContent.Substring(3, 1) = ":" And srtContent.Substring(9, 1) = "]" And (srtContent.Substring(1, 1) >= "0" And srtContent.Substring(1, 1) <= "9") And (srtContent.Substring(2, 1) >= "0" And srtContent.Substring(2, 1) <= "9") Then
@@ -145,7 +145,7 @@ Partial Public Class Form1_mci1
 
         End While
 
-        version1reader.Close()
+        reader.Close()
 
         ' ReDim to theRow - 1 gives exactly theRow elements, one for each tagged line that
         ' readLrcFile will fill.
@@ -161,7 +161,6 @@ Partial Public Class Form1_mci1
     Private Sub addAllWords(ByVal srtArray() As Form_mci2.wordAndTime)
         Dim i As Integer = 0
 
-        Dim orderCount As Integer
         Dim words(0) As String
 
         For Each srtwordandtime As Form_mci2.wordAndTime In srtArray
@@ -207,7 +206,6 @@ Partial Public Class Form1_mci1
 
         Next
 
-        orderCount = ListBox1.Items.Count
 
 
     End Sub
@@ -261,7 +259,7 @@ Partial Public Class Form1_mci1
     ''' <summary>
     ''' read srt file
     ''' </summary>
-    Private Sub readSrtFile(ByVal srtFilename As String, ByRef srtArrary() As Form_mci2.wordAndTime)
+    Private Sub readSrtFile(ByVal srtFilename As String, ByRef srtArray() As Form_mci2.wordAndTime)
 
         Dim srtContent As String = Nothing
         Dim totalRow As Integer
@@ -279,7 +277,7 @@ Partial Public Class Form1_mci1
         While srtContent IsNot Nothing
 
             If isNumber(srtContent) Then '行号
-                srtArrary(totalRow).wordIndex = totalRow
+                srtArray(totalRow).wordIndex = totalRow
             ElseIf isTimeTag(srtContent) Then '时间标签
                 ' An SRT time tag reads "hh:mm:ss,mmm --> hh:mm:ss,mmm", which is 29 characters.
                 ' "00:01:02,500" gives 62.5 s, and the end time starts at position 17.
@@ -288,8 +286,8 @@ Partial Public Class Form1_mci1
                 endBase = CType(srtContent.Substring(17, 2), Double) * 3600 + CType(srtContent.Substring(20, 2), Double) * 60 + CType(srtContent.Substring(23, 2), Double) * 1 + CType(srtContent.Substring(26, 3), Double) * 0.001
 
                 If beginBase < endBase Then
-                    srtArrary(totalRow).timeBegin = beginBase
-                    srtArrary(totalRow).timeEnd = endBase
+                    srtArray(totalRow).timeBegin = beginBase
+                    srtArray(totalRow).timeEnd = endBase
                 Else
                     '不成样子的记录放弃: its text lines are skipped, and the next block reuses the slot
                     Do
@@ -299,12 +297,12 @@ Partial Public Class Form1_mci1
             ElseIf srtContent <> "" Then '字幕文本
                 '多行合并，直到文本结束
                 While srtContent <> ""
-                    srtArrary(totalRow).word &= srtContent
+                    srtArray(totalRow).word &= srtContent
                     srtContent = theReader.ReadLine
                 End While
                 ' A block that is only a single space is dropped by letting the next block reuse
                 ' its slot.
-                If srtArrary(totalRow).word = " " Then
+                If srtArray(totalRow).word = " " Then
                     totalRow = totalRow - 1
                 End If
                 ' The row moves forward only after a text block, so the number, time tag and text
@@ -316,7 +314,7 @@ Partial Public Class Form1_mci1
         End While
 
         ' totalRow is one past the last filled slot, so the array ends at totalRow - 1.
-        ReDim Preserve srtArrary(totalRow - 1)
+        ReDim Preserve srtArray(totalRow - 1)
 
         theReader.Close()
 
@@ -326,17 +324,17 @@ Partial Public Class Form1_mci1
     ''' <summary>
     ''' count srtfile
     ''' </summary>
-    Private Sub countSrtFile(ByVal srtFilename As String, ByRef srtArrary() As Form_mci2.wordAndTime)
-        Dim version1reader As StreamReader
+    Private Sub countSrtFile(ByVal srtFilename As String, ByRef srtArray() As Form_mci2.wordAndTime)
+        Dim reader As StreamReader
 
         Dim srtContent As String = Nothing
         Dim totalRow As Integer
 
-        version1reader = File.OpenText(srtFilename)
+        reader = File.OpenText(srtFilename)
 
         totalRow = 0
-        While version1reader.Peek <> -1
-            srtContent = version1reader.ReadLine
+        While reader.Peek <> -1
+            srtContent = reader.ReadLine
             If isNumber(srtContent) Then
                 totalRow = CType(srtContent, Integer)
             End If
@@ -344,9 +342,9 @@ Partial Public Class Form1_mci1
 
         ' totalRow holds the number on the last numeric line, not the largest one. The array gets
         ' totalRow + 1 slots because readSrtFile leaves slot 0 unused.
-        ReDim srtArrary(totalRow)
+        ReDim srtArray(totalRow)
 
-        version1reader.Close()
+        reader.Close()
 
     End Sub
 
@@ -396,7 +394,7 @@ Partial Public Class Form1_mci1
     ''' <summary>
     ''' check if a line of srt file contains subtitle
     ''' </summary>
-    Private Function isSctript(ByVal theLine As String) As Boolean
+    Private Function isScript(ByVal theLine As String) As Boolean
         ' Any non-empty line that is neither a number nor a time tag counts as caption text,
         ' including a caption made only of digits.
         If Not isNumber(theLine) And Not isTimeTag(theLine) And theLine <> Nothing Then
@@ -423,13 +421,13 @@ Partial Public Class Form1_mci1
                     ' equal each entry's place in srtArray1. When several lines match, the last
                     ' one wins.
                     srtArray1(lineArray1.wordIndex).word2 = lineArray2.word
-                    okla = True
+                    secondSubtitleMatched = True
                 End If
             Next
         Next
 
-        ' Returns the okla field, which this function only ever sets to True.
-        Return okla
+        ' Returns the secondSubtitleMatched field, which this function only ever sets to True.
+        Return secondSubtitleMatched
     End Function
 
 End Class

@@ -127,10 +127,10 @@ Public Class CinemaTests
                    Dim c As SyraTo.Form1_mci1 = Forms.Form1_mci1
                    c.Button3.PerformClick()
                    Dim buttons As Button() = {c.Button13, c.Button10, c.Button11, c.Button12}
-                   Dim anum As FieldInfo = GetType(SyraTo.Form1_mci1).GetField("anum", BindingFlags.Instance Or BindingFlags.NonPublic)
+                   Dim rightButton As FieldInfo = GetType(SyraTo.Form1_mci1).GetField("rightButton", BindingFlags.Instance Or BindingFlags.NonPublic)
                    c.CheckBox3.Checked = True
                    c.Button14.PerformClick()
-                   Dim right As Button = buttons(anum.GetValue(c) - 1)
+                   Dim right As Button = buttons(rightButton.GetValue(c) - 1)
                    Assert.Equal("Hello there my friend", right.Text)
                    buttons.First(Function(b) b IsNot right).PerformClick()
                    Assert.Equal(Color.Red, right.BackColor)
@@ -141,13 +141,13 @@ Public Class CinemaTests
                    c.Button18.PerformClick()
                    c.Button16.PerformClick()
                    Assert.Equal("1", c.TextBox1.Text)
-                   right = buttons(anum.GetValue(c) - 1)
+                   right = buttons(rightButton.GetValue(c) - 1)
                    Assert.Equal("你好，我的朋友", right.Text)
                    right.PerformClick()
                    Assert.Equal(Color.Green, right.BackColor)
                    Assert.Equal(0, c.ContextMenuStrip2.Items.Count)
                    c.Button17.PerformClick()
-                   Assert.Equal("你好，我的朋友", buttons(anum.GetValue(c) - 1).Text)
+                   Assert.Equal("你好，我的朋友", buttons(rightButton.GetValue(c) - 1).Text)
                End Sub)
     End Sub
 
