@@ -40,22 +40,22 @@ Public Class Form_ciba2bob
     Private Sub convertWordPower()
         Dim counter As Integer = 0
         ' Show dialog
-        Dim ciukuFile As String
+        Dim notebookFile As String
         Try
             If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
-            For Each ciukuFile In Me.OpenFileDialog1.FileNames()
+            For Each notebookFile In Me.OpenFileDialog1.FileNames()
                 ' Both counters must be reset for every file: readAFile stops at wordNum and
                 ' writeAFile writes up to i.
                 wordNum = 0
                 i = 0
-                countWordsInFile(ciukuFile, wordNum) ' count # of words in a file
+                countWordsInFile(notebookFile, wordNum) ' count # of words in a file
                 ' ReDim takes an upper bound, so this gives wordNum + 1 slots, indices 0 to
                 ' wordNum.
                 ReDim wordList(wordNum)              ' allocate memory dynamically according to # of words in file
-                readAFile(ciukuFile, wordList)       ' read a file into a structure 
+                readAFile(notebookFile, wordList)    ' read a file into a structure 
                 ' The prefix goes in front of the file name, so "C:\a\words.txt" with "CiKu_"
                 ' becomes "C:\a\CiKu_words.txt".
-                fileOutput = ciukuFile.Insert(ciukuFile.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1, Me.TextBox1.Text) ' create name of output file (with full path)
+                fileOutput = notebookFile.Insert(notebookFile.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1, Me.TextBox1.Text) ' create name of output file (with full path)
                 writeAFile(fileOutput, wordList)     ' write the content of a structure to a file.
 
                 ' copy the file fileOutput to c:\mentor_ciku folder

@@ -37,19 +37,9 @@ Public Class turnInHomework
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim task_ID, file_name, StudentsWordCount, days_limit, class_ID, AttendClassCount, Homeworkscores, label13Value, order As String
 
-        Dim p_1 As String = "p_1="
-        Dim p_2 As String = "p_2="
-        Dim p_3 As String = "p_3="
-        Dim p_4 As String = "p_4="
-        Dim p_5 As String = "p_5="
-        Dim p_6 As String = "p_6="
-        Dim p_7 As String = "p_7="
-        Dim p_8 As String = "p_8="
-        Dim p_9 As String = "p_9="
-        Dim join As String
         Dim postData As String
-        Dim type As Object
-        Dim length As Object
+        Dim headers As String
+        Dim postBytes As Byte()
 
         ' This is the value kept by the last successful task read. If the task was never read, it
         ' is Nothing and p_1 goes out empty.
@@ -63,24 +53,23 @@ Public Class turnInHomework
         label13Value = Form1.Label13.Text
         order = Dialog2.order
 
-        join = "&"
         ' Values are URL-encoded (UTF-8) and joined in order, e.g. "p_1=12&p_2=...&p_9=3".
-        postData = p_1 & Net.WebUtility.UrlEncode(task_ID) & join & _
-                    p_2 & Net.WebUtility.UrlEncode(file_name) & join & _
-                    p_3 & Net.WebUtility.UrlEncode(StudentsWordCount) & join & _
-                    p_4 & Net.WebUtility.UrlEncode(days_limit) & join & _
-                    p_5 & Net.WebUtility.UrlEncode(class_ID) & join & _
-                    p_6 & Net.WebUtility.UrlEncode(AttendClassCount) & join & _
-                    p_7 & Net.WebUtility.UrlEncode(Homeworkscores) & join & _
-                    p_8 & Net.WebUtility.UrlEncode(label13Value) & join & _
-                    p_9 & Net.WebUtility.UrlEncode(order)
+        postData = "p_1=" & Net.WebUtility.UrlEncode(task_ID) & "&" & _
+                    "p_2=" & Net.WebUtility.UrlEncode(file_name) & "&" & _
+                    "p_3=" & Net.WebUtility.UrlEncode(StudentsWordCount) & "&" & _
+                    "p_4=" & Net.WebUtility.UrlEncode(days_limit) & "&" & _
+                    "p_5=" & Net.WebUtility.UrlEncode(class_ID) & "&" & _
+                    "p_6=" & Net.WebUtility.UrlEncode(AttendClassCount) & "&" & _
+                    "p_7=" & Net.WebUtility.UrlEncode(Homeworkscores) & "&" & _
+                    "p_8=" & Net.WebUtility.UrlEncode(label13Value) & "&" & _
+                    "p_9=" & Net.WebUtility.UrlEncode(order)
 
-        type = "Content-Type: application/x-www-form-urlencoded" & vbCrLf
-        length = System.Text.Encoding.UTF8.GetBytes(postData)
+        headers = "Content-Type: application/x-www-form-urlencoded" & vbCrLf
+        postBytes = System.Text.Encoding.UTF8.GetBytes(postData)
         ' Passing post data makes the browser send a POST instead of a GET. The result page
         ' replaces the current page in the same browser, so the login session from the first step
         ' is kept.
-        WebBrowser1.Navigate("http://localhost/Bob/taskOfTheClassDetial.php", Nothing, length, type)
+        WebBrowser1.Navigate("http://localhost/Bob/taskOfTheClassDetial.php", Nothing, postBytes, headers)
     End Sub
 
     ''' <summary>
