@@ -950,16 +950,16 @@ Public Class Form1
         Dim doc As New XmlDocument
         doc.LoadXml(tempString)
 
-        Dim x As XmlNodeList
-        Dim pronounce As XmlNodeList
-        x = doc.GetElementsByTagName("pron")
-        AxWindowsMediaPlayer1.URL = x(0).InnerText
+        Dim pronNodes As XmlNodeList
+        Dim psNodes As XmlNodeList
+        pronNodes = doc.GetElementsByTagName("pron")
+        AxWindowsMediaPlayer1.URL = pronNodes(0).InnerText
         AxWindowsMediaPlayer1.Ctlcontrols.play()
 
-        pronounce = doc.GetElementsByTagName("ps")
-        Dim pi As String
-        pi = pronounce(0).InnerText
-        Label14.Text = "[" & pi & "]"
+        psNodes = doc.GetElementsByTagName("ps")
+        Dim phonetic As String
+        phonetic = psNodes(0).InnerText
+        Label14.Text = "[" & phonetic & "]"
     End Sub
     ''' <summary>
     ''' Fills pronounce from the first &lt;pron&gt; element and sound from the first &lt;ps&gt;
@@ -978,7 +978,7 @@ Public Class Form1
             Dim doc As XmlDocument
             streamReceive = httpRP.GetResponseStream
             streamRead = New StreamReader(streamReceive)
-            Dim x, pronounce_local As XmlNodeList
+            Dim pronNodes, psNodes As XmlNodeList
             Do While Not streamRead.Peek < 0
                 tempString = streamRead.ReadToEnd
             Loop
@@ -990,10 +990,10 @@ Public Class Form1
 
             ' XmlNodeList returns Nothing for a missing index, so an absent tag raises on
             ' InnerText and lands in Catch.
-            x = doc.GetElementsByTagName("pron")
-            pronounce = x(0).InnerText
-            pronounce_local = doc.GetElementsByTagName("ps")
-            sound = "[" & pronounce_local(0).InnerText & "]"
+            pronNodes = doc.GetElementsByTagName("pron")
+            pronounce = pronNodes(0).InnerText
+            psNodes = doc.GetElementsByTagName("ps")
+            sound = "[" & psNodes(0).InnerText & "]"
         Catch ex As Exception
             ' Both outputs are always overwritten on failure, even if pronounce had already been
             ' set.
@@ -1043,7 +1043,7 @@ Public Class Form1
             Dim doc As XmlDocument
             streamReceive = httpRP.GetResponseStream
             streamRead = New StreamReader(streamReceive)
-            Dim x, y, z As XmlNodeList
+            Dim acceptationNodes, pronNodes, psNodes As XmlNodeList
             Do While Not streamRead.Peek < 0
                 tempString = streamRead.ReadToEnd
             Loop
@@ -1053,12 +1053,12 @@ Public Class Form1
             doc = New XmlDocument
             doc.LoadXml(tempString)
 
-            y = doc.GetElementsByTagName("pron")
-            pronounce = y(0).InnerText
-            z = doc.GetElementsByTagName("ps")
-            sound = "[" & z(0).InnerText & "]"
-            x = doc.GetElementsByTagName("acceptation")
-            meaning = "[" & x(0).InnerText & "]"
+            pronNodes = doc.GetElementsByTagName("pron")
+            pronounce = pronNodes(0).InnerText
+            psNodes = doc.GetElementsByTagName("ps")
+            sound = "[" & psNodes(0).InnerText & "]"
+            acceptationNodes = doc.GetElementsByTagName("acceptation")
+            meaning = "[" & acceptationNodes(0).InnerText & "]"
         Catch ex As Exception
             pronounce = "c:\windows\media\ding.wav"
             sound = "没有音标"
